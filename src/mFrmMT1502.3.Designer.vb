@@ -1,0 +1,53 @@
+Partial Class mFrmMT1502
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cbo日付From As System.Windows.Forms.ComboBox
+    Friend WithEvents lblMemo1 As System.Windows.Forms.Label
+    Friend WithEvents lbl店舗Note As System.Windows.Forms.Label
+    Friend WithEvents lbl日付Note As System.Windows.Forms.Label
+    Friend WithEvents lbl大分類Note As System.Windows.Forms.Label
+    Friend WithEvents lbl分類Note As System.Windows.Forms.Label
+    Friend WithEvents lbl部門Note As System.Windows.Forms.Label
+    Private WithEvents txt日付To As NnsTextBox.NnsTextBox
+    Friend WithEvents mclMCalender As System.Windows.Forms.MonthCalendar
+    Friend WithEvents chk1_2 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk1_1 As System.Windows.Forms.CheckBox
+    Friend WithEvents lbl仕入先Note As System.Windows.Forms.Label
+    Friend WithEvents lbl仕入先NmTo As System.Windows.Forms.Label
+    Friend WithEvents lbl仕入先NmFrom As System.Windows.Forms.Label
+    Friend WithEvents lbl仕入先から As System.Windows.Forms.Label
+    Private WithEvents txt仕入先To As NnsTextBox.NnsTextBox
+    Friend WithEvents lbl仕入先 As System.Windows.Forms.Label
+    Private WithEvents txt仕入先From As NnsTextBox.NnsTextBox
+    Friend WithEvents cbo仕入先from As System.Windows.Forms.ComboBox
+    Friend WithEvents cbo仕入先To As System.Windows.Forms.ComboBox
+    Friend WithEvents lblメーカーNote As System.Windows.Forms.Label
+    Friend WithEvents lblメーカーNmTo As System.Windows.Forms.Label
+    Friend WithEvents lblメーカーNmFrom As System.Windows.Forms.Label
+    Friend WithEvents lblメーカーから As System.Windows.Forms.Label
+    Private WithEvents txtメーカーTo As NnsTextBox.NnsTextBox
+    Friend WithEvents lblメーカー As System.Windows.Forms.Label
+    Private WithEvents txtメーカーFrom As NnsTextBox.NnsTextBox
+    Friend WithEvents cboメーカーFrom As System.Windows.Forms.ComboBox
+    Friend WithEvents cboメーカーTo As System.Windows.Forms.ComboBox
+    Friend WithEvents chk1_4 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk1_3 As System.Windows.Forms.CheckBox
+    Friend WithEvents dgvTEST1 As System.Windows.Forms.DataGridView
+    Friend WithEvents dgvTEST2 As System.Windows.Forms.DataGridView
+    Friend WithEvents gbox_rbn_1 As System.Windows.Forms.GroupBox
+    Friend WithEvents rbn1_4 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbn1_3 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbn1_2 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbn1_1 As System.Windows.Forms.RadioButton
+    Friend WithEvents lbl日付から As System.Windows.Forms.Label
+    Friend WithEvents cbo日付To As System.Windows.Forms.ComboBox
+    Friend WithEvents lbl日付NmTo As System.Windows.Forms.Label
+    Friend WithEvents lbl年月NmFrom As System.Windows.Forms.Label
+    Friend WithEvents lbl年月 As System.Windows.Forms.Label
+    Private WithEvents txt年月From As NnsTextBox.NnsTextBox
+    Friend WithEvents lbl年月Note As System.Windows.Forms.Label
+    Friend WithEvents cbo年月From As System.Windows.Forms.ComboBox
+    Friend WithEvents lbl年月から As System.Windows.Forms.Label
+    Friend WithEvents cbo年月To As System.Windows.Forms.ComboBox
+    Private WithEvents txt年月To As NnsTextBox.NnsTextBox
+End Class

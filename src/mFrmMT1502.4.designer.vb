@@ -1,0 +1,50 @@
+Partial Class mFrmMT1502
+	Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lbl年月NmTo As System.Windows.Forms.Label
+    Friend WithEvents chk1_5 As System.Windows.Forms.CheckBox
+    Friend WithEvents rbn1_5 As System.Windows.Forms.RadioButton
+    Friend WithEvents gbox_chk_2 As System.Windows.Forms.GroupBox
+    Friend WithEvents chk2_5 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk2_4 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk2_3 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk2_2 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk2_1 As System.Windows.Forms.CheckBox
+    Friend WithEvents gbox_rbn_2 As System.Windows.Forms.GroupBox
+    Friend WithEvents rbn2_5 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbn2_4 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbn2_3 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbn2_2 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbn2_1 As System.Windows.Forms.RadioButton
+    Friend WithEvents chk1_6 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk2_6 As System.Windows.Forms.CheckBox
+    Friend WithEvents rbn1_6 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbn2_6 As System.Windows.Forms.RadioButton
+    Private WithEvents txt商品To As NnsTextBox.NnsTextBox
+    Friend WithEvents lbl商品NmTo As System.Windows.Forms.Label
+    Friend WithEvents lbl商品から As System.Windows.Forms.Label
+    Friend WithEvents lbl商品NmFrom As System.Windows.Forms.Label
+    Friend WithEvents lbl商品 As System.Windows.Forms.Label
+    Private WithEvents txt商品From As NnsTextBox.NnsTextBox
+    Friend WithEvents lbl商品Note As System.Windows.Forms.Label
+    Friend WithEvents cbo商品To As System.Windows.Forms.ComboBox
+    Friend WithEvents cbo商品From As System.Windows.Forms.ComboBox
+    Private WithEvents txt得意先To As NnsTextBox.NnsTextBox
+    Friend WithEvents lbl得意先NmTo As System.Windows.Forms.Label
+    Friend WithEvents lbl得意先から As System.Windows.Forms.Label
+    Friend WithEvents lbl得意先NmFrom As System.Windows.Forms.Label
+    Friend WithEvents lbl得意先 As System.Windows.Forms.Label
+    Private WithEvents txt得意先From As NnsTextBox.NnsTextBox
+    Friend WithEvents lbl得意先Note As System.Windows.Forms.Label
+    Friend WithEvents cbo得意先to As System.Windows.Forms.ComboBox
+    Friend WithEvents cbo得意先From As System.Windows.Forms.ComboBox
+    Private WithEvents txt担当者To As NnsTextBox.NnsTextBox
+    Friend WithEvents lbl担当者NmTo As System.Windows.Forms.Label
+    Friend WithEvents lbl担当者から As System.Windows.Forms.Label
+    Friend WithEvents lbl担当者NmFrom As System.Windows.Forms.Label
+    Friend WithEvents lbl担当者 As System.Windows.Forms.Label
+    Private WithEvents txt担当者From As NnsTextBox.NnsTextBox
+    Friend WithEvents lbl担当者Note As System.Windows.Forms.Label
+    Friend WithEvents cbo担当者To As System.Windows.Forms.ComboBox
+    Friend WithEvents cbo担当者From As System.Windows.Forms.ComboBox
+End Class
