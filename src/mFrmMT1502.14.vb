@@ -59,7 +59,7 @@ Partial Public Class mFrmMT1502
         ' mblnChk_Cancel is left True by the previous LostFocus when that field was defaulted or
         ' failed. The check here is then skipped once, and the flag is recomputed at the end of
         ' this handler.
-        If Not mblnChk_Cancel And txt部門From.WelvolorErrValue = False Then
+        If Not mblnChk_Cancel And txt部門From.NnsErrValue = False Then
             '入力なしの場合、初期値セット
             If CStr(txt部門From.Text) = Nothing Then
                 txt部門From.Text = CStr(gudt項目Data(6).mlngInitFrom)
@@ -86,7 +86,7 @@ Partial Public Class mFrmMT1502
         If mblnERR_On = True Then
             mblnChk_Cancel = True
         End If
-        If txt部門From.WelvolorErrValue = True Then
+        If txt部門From.NnsErrValue = True Then
             mblnChk_Cancel = True
         End If
     End Sub
@@ -112,7 +112,7 @@ Partial Public Class mFrmMT1502
         mblnERR_On = False
         mconCONTROL = Me.ActiveControl
 
-        If Not mblnChk_Cancel And txt部門To.WelvolorErrValue = False Then
+        If Not mblnChk_Cancel And txt部門To.NnsErrValue = False Then
             '入力なしの場合、初期値セット
             If CStr(txt部門To.Text) = Nothing Then
                 txt部門To.Text = CStr(gudt項目Data(6).mlngInitTo)
@@ -144,7 +144,7 @@ Partial Public Class mFrmMT1502
         If mblnERR_On = True Then
             mblnChk_Cancel = True
         End If
-        If txt部門To.WelvolorErrValue = True Then
+        If txt部門To.NnsErrValue = True Then
             mblnChk_Cancel = True
         End If
     End Sub
@@ -320,7 +320,7 @@ Partial Public Class mFrmMT1502
         mblnERR_On = False
         mconCONTROL = Me.ActiveControl
 
-        If Not mblnChk_Cancel And txt大分類From.WelvolorErrValue = False Then
+        If Not mblnChk_Cancel And txt大分類From.NnsErrValue = False Then
             '入力なしの場合、初期値セット
             If CStr(txt大分類From.Text) = Nothing Then
                 txt大分類From.Text = CStr(gudt項目Data(4).mlngInitFrom)
@@ -346,7 +346,7 @@ Partial Public Class mFrmMT1502
         If mblnERR_On = True Then
             mblnChk_Cancel = True
         End If
-        If txt大分類From.WelvolorErrValue = True Then
+        If txt大分類From.NnsErrValue = True Then
             mblnChk_Cancel = True
         End If
     End Sub
@@ -372,7 +372,7 @@ Partial Public Class mFrmMT1502
         mblnERR_On = False
         mconCONTROL = Me.ActiveControl
 
-        If Not mblnChk_Cancel And txt大分類To.WelvolorErrValue = False Then
+        If Not mblnChk_Cancel And txt大分類To.NnsErrValue = False Then
             '入力なしの場合、初期値セット
             If CStr(txt大分類To.Text) = Nothing Then
                 txt大分類To.Text = CStr(gudt項目Data(4).mlngInitTo)
@@ -403,7 +403,7 @@ Partial Public Class mFrmMT1502
         If mblnERR_On = True Then
             mblnChk_Cancel = True
         End If
-        If txt大分類To.WelvolorErrValue = True Then
+        If txt大分類To.NnsErrValue = True Then
             mblnChk_Cancel = True
         End If
     End Sub

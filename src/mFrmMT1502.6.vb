@@ -176,7 +176,7 @@ Partial Public Class mFrmMT1502
                     Case 7
                         txt大分類From.Text = Format(gFrmMs_Get.mlngOutCD, "####0")
                         lbl大分類NmFrom.Text = gFrmMs_Get.mstrOutNM
-                        If gudt項目Data(C_大分類).mintCopyFlag = 1 Then
+                        If gudt項目Data(C_大分).mintCopyFlag = 1 Then
                             txt大分類To.Text = txt大分類From.Text
                             lbl大分類NmTo.Text = lbl大分類NmFrom.Text
                         End If

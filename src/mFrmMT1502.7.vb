@@ -686,7 +686,7 @@ Partial Public Class mFrmMT1502
         mconCONTROL = Me.ActiveControl
 
         '２重処理チェック
-        If Not (mblnChk_Cancel Or txtクラスFrom.WelvolorErrValue) Then
+        If Not (mblnChk_Cancel Or txtクラスFrom.NnsErrValue) Then
             'FROM 空白チェック
             If txtクラスFrom.Text = Nothing Then
                 '初期表示項目のセット
@@ -716,7 +716,7 @@ Partial Public Class mFrmMT1502
             mblnChk_Cancel = True
         End If
         '２重処理チェック
-        If txtクラスFrom.WelvolorErrValue Then mblnChk_Cancel = True
+        If txtクラスFrom.NnsErrValue Then mblnChk_Cancel = True
     End Sub
     Private Sub txtクラスTo_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtクラスTo.DoubleClick
         Call subタグ処理()

@@ -125,6 +125,7 @@ Partial Public Class mFrmMT1502
     Private mdecRec_Cnt_M As Decimal = 0         'レコード件数・Max
     Private mdecRec_Cnt_T As Decimal = 0         'レコード件数・現在
     Private mintHomeFlag As Integer = 0
+    Private mblnFromTo As Boolean                'From を To へ写す（Enter で有効）
 
     Private mTxtBox As NnsTextBox.NnsTextBox
     Private mintTag As Integer
