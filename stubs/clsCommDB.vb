@@ -49,31 +49,102 @@ Namespace clsCommDB
         Public mstrCSV_Write_File_Name As String = ""
         Public mintCSV_Write_Status As Integer
 
+        ''' <summary>共通設定ファイル（実行フォルダの INI\CommDB.xml）</summary>
+        Private ReadOnly Property mstrIniFile As String
+            Get
+                Return Path.Combine(mstrPATH, "INI", "CommDB.xml")
+            End Get
+        End Property
+
+        ''' <summary>共通設定ファイルを Xml初期設定 へ読み込む。</summary>
         Public Function pfc共通開始(ByVal objForm As Object) As Boolean
-            Return True
+            Try
+                Using reader As New StreamReader(mstrIniFile)
+                    Xml初期設定 = CType(New System.Xml.Serialization.XmlSerializer(GetType(XmlCommon)).Deserialize(reader), XmlCommon)
+                End Using
+                Return True
+            Catch ex As Exception
+                Return False
+            End Try
         End Function
 
+        ''' <summary>Xml初期設定 を共通設定ファイルへ書き戻す。</summary>
         Public Sub psb共通終了()
+            Using writer As New StreamWriter(mstrIniFile, False)
+                Call New System.Xml.Serialization.XmlSerializer(GetType(XmlCommon)).Serialize(writer, Xml初期設定)
+            End Using
         End Sub
 
+        ''' <summary>設定（Xmlオラクル）の接続文字列でデータベースを開く。</summary>
         Public Function pfcDBOpen() As Boolean
-            Return True
+            Try
+                mcnnMate = New Npgsql.NpgsqlConnection(Xml初期設定.Xmlオラクル)
+                mcnnMate.Open()
+                Return True
+            Catch ex As Exception
+                Return False
+            End Try
         End Function
 
+        ''' <summary>データベースの時計から mintSYSDATE (yyyymmdd) と mintSYSDATE_Time (hhmmss) を得る。</summary>
         Public Function pfcGetSysdate() As Boolean
+            Using cmd As New Npgsql.NpgsqlCommand("SELECT to_char(localtimestamp, 'YYYYMMDD')::integer, to_char(localtimestamp, 'HH24MISS')::integer", mcnnMate)
+                Using dr = cmd.ExecuteReader()
+                    If Not dr.Read() Then Return False
+                    mintSYSDATE = dr.GetInt32(0)
+                    mintSYSDATE_Time = dr.GetInt32(1)
+                End Using
+            End Using
             Return True
         End Function
 
+        ''' <summary>メッセージ表から番号 intFrom の文を mstrMsg_1 へ読む。</summary>
         Public Function FncGET_MSG(ByVal intFrom As Integer, ByVal intTo As Integer) As Boolean
+            Using cmd As New Npgsql.NpgsqlCommand("SELECT msg FROM m_msg WHERE no = @no", mcnnMate)
+                cmd.Parameters.AddWithValue("no", intFrom)
+                Dim obj As Object = cmd.ExecuteScalar()
+                If obj Is Nothing Then Return False
+                mstrMsg_1 = CStr(obj)
+            End Using
             Return True
         End Function
 
+        ''' <summary>
+        ''' 保存ダイアログで書出し先を選ぶ。mintCSV_Write_Status 0:選択 1:取消 2:拡張子違い 9:エラー
+        ''' </summary>
         Public Function pfcCSV_Write_Main() As Boolean
-            Return True
+            Try
+                Using dlg As New SaveFileDialog
+                    dlg.Title = mstrCSV_Write_Title
+                    dlg.FileName = mstrCSV_Write_Name
+                    dlg.Filter = mstrCSV_Write_Filter
+                    If mstrCSV_Write_Path <> "" AndAlso Directory.Exists(mstrCSV_Write_Path) Then dlg.InitialDirectory = mstrCSV_Write_Path
+                    If dlg.ShowDialog() <> DialogResult.OK Then
+                        mintCSV_Write_Status = 1
+                    ElseIf String.Compare(Path.GetExtension(dlg.FileName), mstrCSV_Write_Filter_Chk, True) <> 0 Then
+                        mintCSV_Write_Status = 2
+                    Else
+                        mstrCSV_Write_File_Name = dlg.FileName
+                        mstrCSV_Write_Path = Path.GetDirectoryName(dlg.FileName)
+                        mintCSV_Write_Status = 0
+                    End If
+                End Using
+            Catch ex As Exception
+                mintCSV_Write_Status = 9
+            End Try
+            Return mintCSV_Write_Status = 0
         End Function
 
+        ''' <summary>書出し先ファイルへ１行書く（Shift_JIS）。blnAppend が False なら新しく作る。</summary>
         Public Function pfcCSV_Write_Item(ByVal strPGMID As String, ByVal blnAppend As Boolean, ByVal strLine As String) As Boolean
-            Return True
+            Try
+                Using writer As New StreamWriter(mstrCSV_Write_File_Name, blnAppend, System.Text.Encoding.GetEncoding("Shift_JIS"))
+                    writer.WriteLine(strLine)
+                End Using
+                Return True
+            Catch ex As Exception
+                Return False
+            End Try
         End Function
     End Class
 End Namespace

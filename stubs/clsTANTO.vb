@@ -13,8 +13,18 @@ Namespace clsTANTO
             End Get
         End Property
 
+        ''' <summary>会社 mintKAISYA の担当者 mlngCD を引き、名前とパスワードを得る。</summary>
         Public Function fncTANTO_Check() As Boolean
-            Return False
+            Using cmd As New Npgsql.NpgsqlCommand("SELECT nm, password FROM m_tanto WHERE kaisya = @kaisya AND cd = @cd", mcnnMate)
+                cmd.Parameters.AddWithValue("kaisya", mintKAISYA)
+                cmd.Parameters.AddWithValue("cd", mlngCD)
+                Using dr = cmd.ExecuteReader()
+                    If Not dr.Read() Then Return False
+                    mstrTANTO_Name = dr.GetString(0)
+                    mintPassWord = dr.GetInt32(1)
+                End Using
+            End Using
+            Return True
         End Function
     End Class
 End Namespace
