@@ -360,8 +360,7 @@ Partial Public Class mFrmMT1502
 
         Dim volValue As Boolean
 
-        ' The error flag starts True and is cleared on no path in this routine.
-        mblnERR_On = True       '///　フィールドエラーフラグ
+        mblnERR_On = False      '///　フィールドエラーフラグ
 
         If mblnChk_Cancel Then
             '///　キャンセル処理ならば何もしない
