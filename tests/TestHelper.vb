@@ -103,10 +103,11 @@ Public Module TestHelper
         tmr.Start()
     End Sub
 
-    ''' <summary>メッセージボックスの文を読んで閉じる。</summary>
+    ''' <summary>メッセージボックスの文（Mono の MessageBoxForm は msgbox_text に持つ）と題を読んで閉じる。</summary>
     Public Sub subMsgBox応答(ByVal frmOwner As Form, ByVal lstMsg As List(Of String))
         subDialog応答(frmOwner, Function(frm)
-                                 lstMsg.Add(String.Join(" ", fncControls(frm).Select(Function(c) c.Text)) & " " & frm.Text)
+                                 Dim fld = frm.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                 lstMsg.Add(If(fld Is Nothing, "", CStr(fld.GetValue(frm))) & "|" & frm.Text)
                                  frm.Close()
                                  Return True
                              End Function)
