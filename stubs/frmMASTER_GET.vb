@@ -27,9 +27,10 @@ Namespace frmMASTER_GET
 
         Public Sub New()
             Text = "マスタ検索"
-            StartPosition = FormStartPosition.CenterParent
+            StartPosition = FormStartPosition.CenterScreen
             ClientSize = New Size(480, 400)
             KeyPreview = True
+            Font = New Font(Font.FontFamily, 12)
             With mdgvList
                 .Dock = DockStyle.Fill
                 .ReadOnly = True
