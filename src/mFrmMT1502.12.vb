@@ -216,8 +216,8 @@ Partial Public Class mFrmMT1502
         '********************************************************************************
         If gudt項目Data(12).mintFlag = 1 Then      '処理ID=1でクラス使用のとき
 
-            Me.lbl担当者NmFrom.Text = fncclass_Nm_Get(CType(Me.txtクラスFrom, System.Windows.Forms.TextBox).Text)
-            Me.lbl担当者NmTo.Text = fncclass_Nm_Get(CType(Me.txtクラスTo, System.Windows.Forms.TextBox).Text)
+            Me.lblクラスNmFrom.Text = fncclass_Nm_Get(CType(Me.txtクラスFrom, System.Windows.Forms.TextBox).Text)
+            Me.lblクラスNmTo.Text = fncclass_Nm_Get(CType(Me.txtクラスTo, System.Windows.Forms.TextBox).Text)
         End If
 
         Me.mclMCalender.Visible = False         'カレンダー非表示

@@ -176,11 +176,11 @@ Public Class ConditionTests
     End Sub
 
     <Fact>
-    Public Sub 定義で仕入先を入れると行が出て名前を引く()
+    Public Sub 定義で仕入先とメーカーを入れると行が出て名前を引き_逆転は手前の画面のパネルへ()
         Dim frm As mFrmMT1502 = fnc画面起動()
         frm.Close()
         Dim strXml As String = File.ReadAllText(gstr画面定義File, Text.Encoding.GetEncoding("Shift_JIS"))
-        strXml = Text.RegularExpressions.Regex.Replace(strXml, "(仕入先\*:\s*,)0000,", "${1}0001,")
+        strXml = Text.RegularExpressions.Regex.Replace(strXml, "((仕入先|メーカー)\*:\s*,)0000,", "${1}0001,")
         File.WriteAllText(gstr画面定義File, strXml, Text.Encoding.GetEncoding("Shift_JIS"))
 
         frm = fnc画面起動(True)
@@ -189,6 +189,16 @@ Public Class ConditionTests
             Assert.Equal(3, fncControl(Of ComboBox)(frm, "cbo仕入先From").Items.Count)
             subEntry(frm, "txt仕入先From", "200")
             Assert.Equal("関東食品", fncControl(Of Label)(frm, "lbl仕入先NmFrom").Text)
+
+            ' メーカーの逆転は CntFP モジュール（E999）経由で、この画面のパネルに出る
+            subEntry(frm, "txtメーカーFrom", "3000")
+            Assert.Equal("花王石鹸", fncControl(Of Label)(frm, "lblメーカーNmFrom").Text)
+            Dim txtメーカーTo As TextBox = fncControl(Of TextBox)(frm, "txtメーカーTo")
+            txtメーカーTo.SelectAll()
+            subType(txtメーカーTo, "1000")
+            subPress(frm, Keys.Enter)
+            Assert.Equal("開始コードより大きいコードを入れて下さい。", fncControls(frm.CntFP).OfType(Of Label).First().Text)
+            Assert.Same(txtメーカーTo, frm.ActiveControl)
         Finally
             frm.Close()
         End Try
