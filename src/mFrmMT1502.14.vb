@@ -557,6 +557,7 @@ Partial Public Class mFrmMT1502
         ' ワークテーブルのクリア
         gdtbMain.Clear()
         gdtbKyaku.Clear()
+        gdtbTenpoTotal.Clear()
 
         ' These settings must be in place before Fnc日付範囲取得 and Fnc年月範囲取得 run, since those calls
         ' work from them.

@@ -441,9 +441,10 @@ Partial Public Class mFrmMT1502
 
         '-- NO8 店別データ処理 --
         '-- 店別データテーブルに更新
-        If intTYpe = 8 Then
+        If intTYpe = 7 Or intTYpe = 8 Then
 
-            ' Only type 8 feeds gdtbTenpoTotal. Find with one value matches its single-column key.
+            ' Types 7 (stock) and 8 (month sales) feed gdtbTenpoTotal. Find with one value matches its
+            ' single-column key.
             itemFindtentyo(0) = gItemData.intTENPO                        '店舗CD
 
 
@@ -644,14 +645,15 @@ Partial Public Class mFrmMT1502
     Private Sub subTenpoTotal_Update(ByVal intType As Integer, _
                                      ByVal rowFind As DataRow)
 
-        ' intType is not used. Every call adds quantity, sales, discount and the stock formula
-        ' from whatever gItemData currently holds.
-        rowFind.Item("M_KOSU") = CDec(rowFind.Item("M_KOSU")) + gItemData.decKosu
-        rowFind.Item("M_URKEI") = CDec(rowFind.Item("M_URKEI")) + gItemData.decUrkei
-        rowFind.Item("M_NEBIKI") = CDec(rowFind.Item("M_NEBIKI")) + gItemData.decNebiki
-
-        rowFind.Item("M_ZAIKO") = CDec(rowFind.Item("M_ZAIKO")) + gItemData.decSzai_Ta_Dkei + gItemData.decSsir_Dkei _
-                                  + gItemData.decSido_Dkei - gItemData.decSUri_Dkei
+        ' Type 8 adds quantity, sales and discount; type 7 adds the stock formula.
+        If intType = 8 Then
+            rowFind.Item("M_KOSU") = CDec(rowFind.Item("M_KOSU")) + gItemData.decKosu
+            rowFind.Item("M_URKEI") = CDec(rowFind.Item("M_URKEI")) + gItemData.decUrkei
+            rowFind.Item("M_NEBIKI") = CDec(rowFind.Item("M_NEBIKI")) + gItemData.decNebiki
+        Else
+            rowFind.Item("M_ZAIKO") = CDec(rowFind.Item("M_ZAIKO")) + gItemData.decSzai_Ta_Dkei + gItemData.decSsir_Dkei _
+                                      + gItemData.decSido_Dkei - gItemData.decSUri_Dkei
+        End If
 
 
     End Sub

@@ -48,6 +48,8 @@ UPDATE t_uriage SET urkei = urkei * 8 / 10 WHERE hiduke < 20260000;
 INSERT INTO t_yosan SELECT 1, t, 20261100 + d, b, (t * 1000 + b * 100) * 3
 FROM generate_series(1, 3) t, generate_series(1, 30) d, generate_series(1, 5) b;
 
--- 在庫移動: 2026-11 per store, department and day.
-INSERT INTO t_zaiko SELECT 1, t, 20261100 + d, b, CASE WHEN d = 1 THEN t * 10000 + b * 1000 ELSE 0 END, b * 500, CASE WHEN t = 2 THEN 100 ELSE 0 END, (t * 100 + b * 20) * 2
-FROM generate_series(1, 3) t, generate_series(1, 30) d, generate_series(1, 5) b;
+-- 在庫移動: 2026-11 per store, department and day; szai_ta is the day's opening stock (the day before's
+-- closing), so opening + purchases + transfers - sold at cost of one day is the stock on hand that evening.
+INSERT INTO t_zaiko SELECT 1, t, 20261100 + d, b, t * 10000 + b * 1000 + (d - 1) * (b * 500 + sido - suri), b * 500, sido, suri
+FROM generate_series(1, 3) t, generate_series(1, 30) d, generate_series(1, 5) b,
+     LATERAL (SELECT CASE WHEN t = 2 THEN 100 ELSE 0 END AS sido, (t * 100 + b * 20) * 2 AS suri) m;
