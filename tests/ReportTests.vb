@@ -12,11 +12,13 @@ Public Class ReportTests
                              End Function)
     End Sub
 
-    ''' <summary>条件画面を起動し、日付 2026/11/10 を入れる。</summary>
+    ''' <summary>条件画面を起動し、利用者のように日付 2026/11/10 を入れて次の欄へ移る。</summary>
     Private Function fnc起動_日付() As mFrmMT1502
         Dim frm As mFrmMT1502 = fnc画面起動()
-        fncControl(Of TextBox)(frm, "txt日付From").Text = "20261110"
-        fncControl(Of TextBox)(frm, "txt日付To").Text = "20261110"
+        Dim txtDate As TextBox = fncControl(Of TextBox)(frm, "txt日付From")
+        txtDate.Focus() : subDoEvents(50)
+        txtDate.Text = "2026/11/10"
+        fncControl(Of TextBox)(frm, "txt大分類From").Focus() : subDoEvents(100)
         Return frm
     End Function
 
