@@ -527,6 +527,22 @@ Public Class RptMT1502_Out
 
         intRCnt = 0
 
+        ' A group's footers print only after the next row has been fetched (or EOF returned), so
+        ' the previous row is taken in here. mintTenpo is then the store of the group the footers
+        ' close, and each level's prior-year sales and budget cover only that group's rows.
+        If mintI > 0 Then
+            Dim drPrev As DataRow = gdtbMain.Rows(mintI - 1)
+            mintTenpo = CInt(drPrev("TENPO"))
+            mdecBunri_ZyUrkei = mdecBunri_ZyUrkei + CDec(drPrev("ZY_URKEI"))
+            mdecBunri_Yosan = mdecBunri_Yosan + CDec(drPrev("M_YOSAN"))
+
+            mdecDbnri_ZyUrkei = mdecDbnri_ZyUrkei + CDec(drPrev("ZY_URKEI"))
+            mdecDbnri_Yosan = mdecDbnri_Yosan + CDec(drPrev("M_YOSAN"))
+
+            mdecTenpo_ZyUrkei = mdecTenpo_ZyUrkei + CDec(drPrev("ZY_URKEI"))
+            mdecTenpo_Yosan = mdecTenpo_Yosan + CDec(drPrev("M_YOSAN"))
+        End If
+
         ' Ends the data once every row up to mintDitailMax - 1 has been read. With zero rows, the
         ' first call already returns EOF and no detail prints.
         If mintI > (mintDitailMax - 1) Then
@@ -546,21 +562,6 @@ Public Class RptMT1502_Out
         Fields("BUNRI_KEY").Value = Format(dr("BUNRI"), "###0")
         '【分類細別キー】
         Fields("DBNRI_KEY").Value = Format(dr("DBNRI"), "###0")
-
-        ' Store of the most recently fetched row. The three group footers use it to find the store
-        ' total in gdtbTenpoTotal, since they have no row of their own.
-        mintTenpo = CInt(dr("TENPO"))
-        ' The prior-year sales and budget of every fetched row go into all three levels at once.
-        ' Each group footer divides by its own pair and then clears it, so a level's sum covers
-        ' only the rows fetched since that footer last ran.
-        mdecBunri_ZyUrkei = mdecBunri_ZyUrkei + CDec(dr("ZY_URKEI"))
-        mdecBunri_Yosan = mdecBunri_Yosan + CDec(dr("M_YOSAN"))
-
-        mdecDbnri_ZyUrkei = mdecDbnri_ZyUrkei + CDec(dr("ZY_URKEI"))
-        mdecDbnri_Yosan = mdecDbnri_Yosan + CDec(dr("M_YOSAN"))
-
-        mdecTenpo_ZyUrkei = mdecTenpo_ZyUrkei + CDec(dr("ZY_URKEI"))
-        mdecTenpo_Yosan = mdecTenpo_Yosan + CDec(dr("M_YOSAN"))
 
         Fields("BUMON").Value = Format(dr("BUMON"), "###0")
         objNewUserKey(0) = CInt(dr("BUMON"))
@@ -983,7 +984,7 @@ Public Class RptMT1502_Out
             End If
         End If
 
-        ' The store's prior-year sum covers every row fetched since the last store footer. Zero on
+        ' The store's prior-year sum covers the rows of this store only. Zero on
         ' either side prints 0.00%.
         If CDec(Me.txtM_URKEI_TENPO.Text) = 0 Or mdecTenpo_ZyUrkei = 0 Then
             Me.txtM_ZENNEN_TENPO.Text = Format(0, "###0.00") & "%"
