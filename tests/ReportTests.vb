@@ -25,6 +25,7 @@ Public Class ReportTests
     ''' <summary>
     ''' 知っているデータ：店舗 1、大分類 1、分類 10 に部門 1・2。店舗の月売上 100,000、在庫 100,000。
     ''' 部門 1 は月売上 30,000（前年 25,000、予算 40,000）、部門 2 は 50,000（前年 50,000、予算 40,000）。
+    ''' その後に店舗 2 の行（月売上 40,000、前年 20,000、店舗の月売上 40,000）が続く。
     ''' </summary>
     Private Function fnc既知データの帳票(ByVal blnBunri As Boolean) As String
         subTest_初期化()
@@ -40,11 +41,13 @@ Public Class ReportTests
             objT.dt.Rows.Add(objT.cd, objT.nm)
         Next
         gdtbBumon.Rows.Add(2, "精肉")
+        gdtbTenpo.Rows.Add(2, "駅前店")
         For Each strCol In "TENPO DBNRI BUNRI BUMON D_URKEI D_KOSU D_NEBIKI M_URKEI M_NEBIKI ZY_URKEI M_YOSAN M_ARA_KIN M_ZAIKO".Split(" "c)
             gdtbMain.Columns.Add(strCol, GetType(Decimal))
         Next
         gdtbMain.Rows.Add(1, 1, 10, 1, 1000, 10, 5, 30000, 100, 25000, 40000, 6000, 50000)
         gdtbMain.Rows.Add(1, 1, 10, 2, 2000, 20, 0, 50000, 0, 50000, 40000, 10000, 30000)
+        gdtbMain.Rows.Add(2, 1, 10, 1, 0, 0, 0, 40000, 0, 20000, 40000, 8000, 10000)
         For Each strCol In "TENPO K1 K2 BUMON D_KYAKU M_KYAKU".Split(" "c)
             gdtbKyaku.Columns.Add(strCol, GetType(Decimal))
         Next
@@ -55,6 +58,7 @@ Public Class ReportTests
         gdtbTenpoTotal.Columns.Add("M_ZAIKO", GetType(Decimal))
         gdtbTenpoTotal.PrimaryKey = {gdtbTenpoTotal.Columns(0)}
         gdtbTenpoTotal.Rows.Add(1, 100000, 100000)
+        gdtbTenpoTotal.Rows.Add(2, 40000, 10000)
 
         gintPrintType = 1
         Dim lstText As New List(Of String)
@@ -135,7 +139,8 @@ Public Class ReportTests
         ' 構成比 30,000/100,000、前年比 30,000/25,000、達成率 30,000/40,000、粗利 6,000 (20%)、在庫 50,000 (50%)
         Assert.Contains(strLines, Function(s) System.Text.RegularExpressions.Regex.IsMatch(s,
             "^\s+1 青果\s+1,000\s+10\s+7\s+5\s+30,000\s+300\s+100\s+30\.00%\s+120\.00%\s+75\.00%\s+6,000\s+20\.00%\s+50,000\s+50\.00%$"))
-        ' 分類計：合計 80,000、構成比 80,000/100,000、前年比 80,000/75,000、達成率 80,000/80,000
+        ' 店舗 1 の分類計（次の店舗の行が読まれた後に印字される）：合計 80,000、構成比 80,000/100,000、
+        ' 前年比 80,000/75,000、達成率 80,000/80,000 で、店舗 2 の行は入らない
         Assert.Contains(strLines, Function(s) System.Text.RegularExpressions.Regex.IsMatch(s,
             "^\s+10 生鮮\s+分類計\s+3,000\s+30\s+7\s+5\s+80,000\s+300\s+100\s+80\.00%\s+106\.67%\s+100\.00%\s+16,000\s+20\.00%\s+80,000\s+80\.00%$"))
         Assert.Contains(strLines, Function(s) s.Contains("食品") AndAlso s.Contains("大分類計"))
