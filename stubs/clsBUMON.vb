@@ -24,16 +24,9 @@ Namespace clsBUMON
 
         ''' <summary>mudtBUMON(0) の会社・部門コードで名称と分類（mintGRUP）を得る。</summary>
         Public Function fnc部門_get() As Boolean
-            Using cmd As New Npgsql.NpgsqlCommand("SELECT nm, grup FROM m_bumon WHERE kaisya = @kaisya AND cd = @cd", mcnnMate)
-                cmd.Parameters.AddWithValue("kaisya", mudtBUMON(0).mintKAISYA)
-                cmd.Parameters.AddWithValue("cd", mudtBUMON(0).mintCD)
-                Using dr = cmd.ExecuteReader()
-                    If Not dr.Read() Then Return False
-                    mudtBUMON(0).mstrNM = dr.GetString(0)
-                    mudtBUMON(0).mintGRUP = dr.GetInt32(1)
-                End Using
-            End Using
-            Return True
+            With mudtBUMON(0)
+                Return fncNM_GRUP_Get(.mintKAISYA, .mintCD, .mstrNM, .mintGRUP)
+            End With
         End Function
 
         ''' <summary>

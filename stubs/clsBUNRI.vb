@@ -24,16 +24,9 @@ Namespace clsBUNRI
 
         ''' <summary>mudtBUNRI(0) の会社・分類コードで名称と大分類（mintGRUP）を得る。</summary>
         Public Function fnc分類_get() As Boolean
-            Using cmd As New Npgsql.NpgsqlCommand("SELECT nm, grup FROM m_bunri WHERE kaisya = @kaisya AND cd = @cd", mcnnMate)
-                cmd.Parameters.AddWithValue("kaisya", mudtBUNRI(0).mintKAISYA)
-                cmd.Parameters.AddWithValue("cd", mudtBUNRI(0).mintCD)
-                Using dr = cmd.ExecuteReader()
-                    If Not dr.Read() Then Return False
-                    mudtBUNRI(0).mstrNM = dr.GetString(0)
-                    mudtBUNRI(0).mintGRUP = dr.GetInt32(1)
-                End Using
-            End Using
-            Return True
+            With mudtBUNRI(0)
+                Return fncNM_GRUP_Get(.mintKAISYA, .mintCD, .mstrNM, .mintGRUP)
+            End With
         End Function
     End Class
 End Namespace

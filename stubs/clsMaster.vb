@@ -18,5 +18,19 @@ Namespace clsCommDB
             End Using
             Return dt.Rows.Count > 0
         End Function
+
+        ''' <summary>会社 intKaisya のコード intCD の名称と上位コード（grup）を得る。見つかれば True。</summary>
+        Protected Function fncNM_GRUP_Get(ByVal intKaisya As Integer, ByVal intCD As Integer, ByRef strNM As String, ByRef intGRUP As Integer) As Boolean
+            Using cmd As New Npgsql.NpgsqlCommand("SELECT nm, grup FROM " & mstrTable & " WHERE kaisya = @kaisya AND cd = @cd", mcnnMate)
+                cmd.Parameters.AddWithValue("kaisya", intKaisya)
+                cmd.Parameters.AddWithValue("cd", intCD)
+                Using dr = cmd.ExecuteReader()
+                    If Not dr.Read() Then Return False
+                    strNM = dr.GetString(0)
+                    intGRUP = dr.GetInt32(1)
+                End Using
+            End Using
+            Return True
+        End Function
     End Class
 End Namespace
