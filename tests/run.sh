@@ -10,4 +10,4 @@ cp -r "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tool
 cp "$top/src/INI/CommDB.xml" "$top/tests/bin/Debug/net48/INI/CommDB.xml"
 export LANG=ja_JP.UTF-8 MONO_IOMAP=all
 cd "$top/tests/bin/Debug/net48"
-xvfb-run -a -s "-screen 0 1280x1024x24" mono xunit.console.exe MT1502.Tests.dll -noappdomain -parallel none "$@"
+timeout 1800 xvfb-run -a -s "-screen 0 1280x1024x24" mono xunit.console.exe MT1502.Tests.dll -noappdomain -parallel none "$@"
