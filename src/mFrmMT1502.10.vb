@@ -97,6 +97,7 @@ Partial Public Class mFrmMT1502
         Else
             If txt商品To.Text = Nothing Then
                 txt商品To.Text = CStr(gudt項目Data(CInt(gudtKmTo.商品)).mlngInitTo)
+                lbl商品NmTo.Text = fncSyohn_Nm_Get(CLng(txt商品To.Text))
                 mblnERR_On = True
             Else
                 lbl商品NmTo.Text = fncSyohn_Nm_Get(CLng(txt商品To.Text))

@@ -29,6 +29,7 @@ Partial Public Class mFrmMT1502
             If txt得意先To.Text = vbNullString Then
                 '----<NULLは認めない>----
                 txt得意先To.Text = gudt項目Data(10).mlngInitTo
+                lbl得意先NmTo.Text = fnckmf_Nm_Get(CLng(txt得意先To.Text))
                 mblnERR_On = True       '///　フィールドエラーフラグ
             Else
                 lbl得意先NmTo.Text = fnckmf_Nm_Get(CLng(txt得意先To.Text))
@@ -244,6 +245,7 @@ Partial Public Class mFrmMT1502
             If txt担当者To.Text = vbNullString Then
                 '----<NULLは認めない>----
                 txt担当者To.Text = gudt項目Data(4).mlngInitTo
+                lbl担当者NmTo.Text = fncTanto_Nm_Get(CLng(txt担当者To.Text))
                 mblnERR_On = True       '///　フィールドエラーフラグ
             Else
                 lbl担当者NmTo.Text = fncTanto_Nm_Get(CLng(txt担当者To.Text))

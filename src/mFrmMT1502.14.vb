@@ -376,6 +376,7 @@ Partial Public Class mFrmMT1502
             '入力なしの場合、初期値セット
             If CStr(txt大分類To.Text) = Nothing Then
                 txt大分類To.Text = CStr(gudt項目Data(4).mlngInitTo)
+                lbl大分類NmTo.Text = fncDbnri_Nm_Get(CInt(txt大分類To.Text))
                 mblnERR_On = True
             Else
                 lbl大分類NmTo.Text = fncDbnri_Nm_Get(CInt(txt大分類To.Text))

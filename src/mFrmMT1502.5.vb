@@ -219,7 +219,7 @@ Partial Public Class mFrmMT1502
 			ElseIf CDec(rec("M_ZAIKO")) = 0 Or _
 				CDec(rec店舗売上("M_ZAIKO")) = 0 Then
 
-				strBuff作成 = strBuff作成 & "0,"
+				strBuff作成 = strBuff作成 & Format(0, "###0.00") & ","
 			Else
 				strBuff作成 = strBuff作成 & Format((CDec(rec("M_ZAIKO")) / CDec(rec店舗売上("M_ZAIKO"))) * 100, "###0.00") & ","
 			End If
@@ -315,6 +315,7 @@ Partial Public Class mFrmMT1502
 					If mdecRec_Cnt > 0 Then
 						gintPrintType = 1
 						objForm.ShowDialog()
+						objForm.Dispose()
 						objForm = Nothing
 					End If
 				End If
@@ -338,6 +339,7 @@ Partial Public Class mFrmMT1502
 					If mdecRec_Cnt > 0 Then
 						gintPrintType = 2
 						objForm.ShowDialog()
+						objForm.Dispose()
 						objForm = Nothing
 					End If
 				End If
@@ -372,6 +374,7 @@ Partial Public Class mFrmMT1502
 						If intPDFFileFlg = 0 Then
 							gintPrintType = 3
 							objForm.ShowDialog()
+							objForm.Dispose()
 							objForm = Nothing
 						End If
 					Else
@@ -420,11 +423,13 @@ Partial Public Class mFrmMT1502
 				Dim frmSetting As FrmMT1502_設定
 				frmSetting = New FrmMT1502_設定
 				frmSetting.ShowDialog()
+				frmSetting.Dispose()
 				frmSetting = Nothing
 
 				CntFP.cntsubFP_Disp(1)
 
 		End Select
+		If Not objForm Is Nothing Then objForm.Dispose()
 		e = 0
 	End Sub
 

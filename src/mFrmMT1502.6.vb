@@ -61,7 +61,7 @@ Partial Public Class mFrmMT1502
                 Case 3
                     mclMCalender.Top = gudt項目Data(2).mintPosY
                     mclMCalender.Left = gudt項目Data(2).mintPosX + C_Left_B
-                    If IsDate(Format(CInt(Replace(txt年月From.Text, "/", "")) * 100 + 1, "0000/00/00")) = True Then
+                    If IsDate(Format(Val(Replace(txt年月From.Text, "/", "")) * 100 + 1, "0000/00/00")) = True Then
                         mclMCalender.SelectionEnd = Format(CInt(Replace(txt年月From.Text, "/", "")) * 100 + 1, "0000/00/00")
                     Else
                         mclMCalender.SelectionEnd = Format(Int(gintSTART_Date), "0000/00/00")
@@ -70,7 +70,7 @@ Partial Public Class mFrmMT1502
                 Case 4
                     mclMCalender.Top = gudt項目Data(2).mintPosY
                     mclMCalender.Left = gudt項目Data(2).mintPosX + C_Left_E
-                    If IsDate(Format(CInt(Replace(txt年月To.Text, "/", "")) * 100 + 1, "0000/00/00")) = True Then
+                    If IsDate(Format(Val(Replace(txt年月To.Text, "/", "")) * 100 + 1, "0000/00/00")) = True Then
                         mclMCalender.SelectionEnd = Format(CInt(Replace(txt年月To.Text, "/", "")) * 100 + 1, "0000/00/00")
                     Else
                         mclMCalender.SelectionEnd = Format(Int(gintSTART_Date), "0000/00/00")
@@ -80,7 +80,7 @@ Partial Public Class mFrmMT1502
                     mclMCalender.Top = gudt項目Data(3).mintPosY
                     mclMCalender.Left = gudt項目Data(3).mintPosX + C_Left_B
 
-                    If IsDate(Format(CInt(Replace(txt日付From.Text, "/", "")), "0000/00/00")) = True Then
+                    If IsDate(Format(Val(Replace(txt日付From.Text, "/", "")), "0000/00/00")) = True Then
                         txt日付From.Text = Format(Format(CInt(Replace(txt日付From.Text, "/", "")), "0000/00/00"), "")
                     Else
                         txt日付From.Text = Format(gintSTART_Date, "0000/00/00")
@@ -89,7 +89,7 @@ Partial Public Class mFrmMT1502
                 Case 6
                     mclMCalender.Top = gudt項目Data(3).mintPosY
                     mclMCalender.Left = gudt項目Data(3).mintPosX + C_Left_E
-                    If IsDate(Format(CInt(Replace(txt日付To.Text, "/", "")), "0000/00/00")) = True Then
+                    If IsDate(Format(Val(Replace(txt日付To.Text, "/", "")), "0000/00/00")) = True Then
                         txt日付To.Text = Format(Format(CInt(Replace(txt日付To.Text, "/", "")), "0000/00/00"), "")
                     Else
                         txt日付To.Text = Format(gintSTART_Date, "0000/00/00")

@@ -25,6 +25,7 @@ Partial Public Class mFrmMT1502
         Else
             If txtクラスTo.Text = Nothing Then
                 txtクラスTo.Text = CStr(gudt項目Data(12).mlngInitTo)
+                lblクラスNmTo.Text = fncclass_Nm_Get((txtクラスTo.Text))
                 mblnERR_On = True
             Else
                 lblクラスNmTo.Text = fncclass_Nm_Get((txtクラスTo.Text))

@@ -89,7 +89,7 @@ Partial Public Class mFrmMT1502
 
         ' The "yyyy/MM" text becomes yyyymm, and yyyymm * 100 + 1 gives yyyymm01, the first day of
         ' that month, formatted as "yyyy/MM/dd" so IsDate can test it.
-        If IsDate(Format(CInt(Replace(txt年月From.Text, "/", "")) * 100 + 1, "0000/00/00")) Then
+        If IsDate(Format(Val(Replace(txt年月From.Text, "/", "")) * 100 + 1, "0000/00/00")) Then
             mclMCalender.SelectionEnd = Format(CInt(Replace(txt年月From.Text, "/", "")) * 100 + 1, "0000/00/00")
         Else
             mclMCalender.SelectionEnd = Format(Int(gintSTART_Date), "0000/00/00")
@@ -165,10 +165,9 @@ Partial Public Class mFrmMT1502
 
                 If txt年月From.Text = Nothing Then
 
-                ElseIf IsDate(Format(CInt(Replace(txt年月From.Text, "/", "")) * 100 + 1, "0000/00/00")) Then
-
-                Else
+                ElseIf IsDate(Format(Val(Replace(txt年月From.Text, "/", "")) * 100 + 1, "0000/00/00")) Then
                     mblnFromTo = True
+                Else
                 End If
             End If
 
@@ -182,7 +181,7 @@ Partial Public Class mFrmMT1502
 
     Private Sub txt年月to_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt年月To.DoubleClick
 
-        If IsDate(Format(CInt(Replace(txt年月To.Text, "/", "")) * 100 + 1, "0000/00/00")) Then
+        If IsDate(Format(Val(Replace(txt年月To.Text, "/", "")) * 100 + 1, "0000/00/00")) Then
             mclMCalender.SelectionEnd = Format(CInt(Replace(txt年月To.Text, "/", "")) * 100 + 1, "0000/00/00")
         Else
             mclMCalender.SelectionEnd = Format(Int(gintSTART_Date), "0000/00/00")
@@ -253,7 +252,7 @@ Partial Public Class mFrmMT1502
 
         ' When mintToTxtFlag is 1, clicking the label does nothing.
         If gudt項目Data(2).mintToTxtFlag <> 1 Then
-            If IsDate(Format(CInt(Replace(txt年月From.Text, "/", "")) * 100 + 1, "0000/00/00")) Then
+            If IsDate(Format(Val(Replace(txt年月From.Text, "/", "")) * 100 + 1, "0000/00/00")) Then
                 mclMCalender.SelectionEnd = Format(CInt(Replace(txt年月From.Text, "/", "")) * 100 + 1, "0000/00/00")
             Else
                 mclMCalender.SelectionEnd = Format(Int(gintSTART_Date), "0000/00/00")
@@ -395,10 +394,9 @@ Partial Public Class mFrmMT1502
 
                 If txt日付From.Text = Nothing Then
 
-                ElseIf IsDate(Format(CInt(Replace(txt日付From.Text, "/", "")), "0000/00/00")) Then
-
-                Else
+                ElseIf IsDate(Format(Val(Replace(txt日付From.Text, "/", "")), "0000/00/00")) Then
                     mblnFromTo = True
+                Else
                 End If
             End If
         End If

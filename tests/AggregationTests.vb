@@ -75,7 +75,7 @@ Public Class AggregationTests
             String.Join(",", decV.Take(7)) & "," &
             If(intTenpo = 99999, "0.00", fnc率(decV(4), decStore(4))) & "," & fnc率(decV(4), decV(7)) & "," & fnc率(decV(4), decV(8)) & "," &
             decV(9) & "," & fnc率(decV(9), decV(4)) & "," & decV(10) & "," &
-            If(intTenpo = 99999, "0.00", If(decV(10) = 0, "0", fnc率(decV(10), decStore(10)))) & ","
+            If(intTenpo = 99999, "0.00", fnc率(decV(10), decStore(10))) & ","
     End Function
 
     Private Function fnc明細行(ByVal strFile As String) As String()

@@ -113,6 +113,14 @@ Public Class ConditionTests
             subPress(frm, Keys.Enter)
             Assert.False(txt日付From.NnsErrValue)
             Assert.Equal("2026/11/30", txt日付From.Text)
+
+            ' 日付にならない "/" で Home：暦を開き、ボックスは起動日
+            txt日付From.Focus()
+            subDoEvents(100)
+            txt日付From.SelectAll()
+            subType(txt日付From, "/")
+            subPress(frm, Keys.Home)
+            Assert.Equal(Format(gintSTART_Date, "0000/00/00"), txt日付From.Text)
         Finally
             frm.Close()
         End Try
@@ -126,6 +134,15 @@ Public Class ConditionTests
             Assert.Equal("本店", fncControl(Of Label)(frm, "lbl店舗NmFrom").Text)
             Assert.Equal("1", fncControl(Of TextBox)(frm, "txt店舗To").Text)     'CopyFlag
             Assert.Equal("本店", fncControl(Of Label)(frm, "lbl店舗NmTo").Text)
+
+            ' 期間指定の年月・日付も CopyFlag が 1 なら、正しい値を To へ写す
+            fncControl(Of RadioButton)(frm, "rbn2_6").Checked = True
+            gudt項目Data(2).mintCopyFlag = 1
+            gudt項目Data(3).mintCopyFlag = 1
+            subEntry(frm, "txt年月From", "202611")
+            Assert.Equal("2026/11", fncControl(Of TextBox)(frm, "txt年月To").Text)
+            subEntry(frm, "txt日付From", "20261110")
+            Assert.Equal("2026/11/10", fncControl(Of TextBox)(frm, "txt日付To").Text)
 
             ' 空欄は定義の初期値
             fncControl(Of TextBox)(frm, "txt大分類To").Focus()
