@@ -606,8 +606,8 @@ Partial Public Class mFrmMT1502
 
             .gPara取得(51).blnGetFlag = True
             .gPara取得(51).intTotal41 = 1
-            .gPara取得(C_レポートF).blnGetFlag = True
-            .gPara取得(C_レポートF).intTotal41 = 1
+            .gPara取得(27).blnGetFlag = True
+            .gPara取得(27).intTotal41 = 1
 
             ' フォームの表示
             .ShowDialog()
@@ -643,8 +643,8 @@ Partial Public Class mFrmMT1502
 
             .gPara取得(51).blnGetFlag = True
             .gPara取得(51).intTotal41 = 1
-            .gPara取得(C_レポートF).blnGetFlag = True
-            .gPara取得(C_レポートF).intTotal41 = 1
+            .gPara取得(27).blnGetFlag = True
+            .gPara取得(27).intTotal41 = 1
 
             ' フォームの表示
             .ShowDialog()
@@ -690,7 +690,7 @@ Partial Public Class mFrmMT1502
             .gPara基本(1).lngFrom = CLng(Replace(CStr(dtMatsuNengetsu), "/", ""))
             .gPara基本(1).lngTo = CLng(Replace(CStr(dtShukeiNengetsu), "/", ""))
 
-            ' The prior-year pass requests only item 51; C_レポートF is not requested here.
+            ' The prior-year pass requests only item 51; item 27 is not requested here.
             .gPara取得(51).blnGetFlag = True
             .gPara取得(51).intTotal41 = 1
 

@@ -14,8 +14,6 @@ Partial Public Class mFrmMT1502
     Private Const C_担当者F As Integer = 21
     ''' <summary>
     ''' These constants are plain slot numbers that follow the same odd From and even To pattern.
-    ''' They also serve as column numbers in sub帳票ヘッダー項目定義変換処理, so changing one moves both the text
-    ''' box slot and the header column it reads.
     ''' </summary>
     Private Const C_クラスF As Integer = 23
     Private Const C_委託F As Integer = 25
@@ -159,7 +157,7 @@ Partial Public Class mFrmMT1502
         CntFP.mcntFPcolFColor(17) = Color.Black
 
         'ファンクションバックアップ
-        For i As Integer = 1 To C_クラスT
+        For i As Integer = 1 To 24
             Fkey(i) = CntFP.mcntFPintF_FUNC(i)
         Next
 
@@ -185,7 +183,7 @@ Partial Public Class mFrmMT1502
     Private Sub subFkey_Function()
         ' Restores the key states saved at startup. Keys changed since then return to their
         ' initial on or off state.
-        For i As Integer = 1 To C_クラスT
+        For i As Integer = 1 To 24
             CntFP.mcntFPintF_FUNC(i) = Fkey(i)
         Next
 
@@ -465,21 +463,19 @@ Partial Public Class mFrmMT1502
             .mstrHeaderNm15 = strData(15)
             .mstrHeaderNm16 = strData(16)
             .mstrHeaderNm17 = strData(17)
-            ' Header columns 18 to 30 are read through the slot constants, which happen to equal
-            ' the column numbers.
-            .mstrHeaderNm18 = strData(C_商品T)
+            .mstrHeaderNm18 = strData(18)
             .mstrHeaderNm19 = strData(19)
             .mstrHeaderNm20 = strData(20)
-            .mstrHeaderNm21 = strData(C_担当者F)
-            .mstrHeaderNm22 = strData(C_担当者T)
-            .mstrHeaderNm23 = strData(C_クラスF)
-            .mstrHeaderNm24 = strData(C_クラスT)
-            .mstrHeaderNm25 = strData(C_委託F)
-            .mstrHeaderNm26 = strData(C_委託T)
-            .mstrHeaderNm27 = strData(C_レポートF)
+            .mstrHeaderNm21 = strData(21)
+            .mstrHeaderNm22 = strData(22)
+            .mstrHeaderNm23 = strData(23)
+            .mstrHeaderNm24 = strData(24)
+            .mstrHeaderNm25 = strData(25)
+            .mstrHeaderNm26 = strData(26)
+            .mstrHeaderNm27 = strData(27)
             .mstrHeaderNm28 = strData(28)
-            .mstrHeaderNm29 = strData(C_レジF)
-            .mstrHeaderNm30 = strData(C_レジT)
+            .mstrHeaderNm29 = strData(29)
+            .mstrHeaderNm30 = strData(30)
         End With
     End Sub
 

@@ -25,7 +25,7 @@ Partial Public Class mFrmMT1502
 
         intIndex = intI
 
-        ' strData needs at least 31 elements, because index 30 (C_レジT) is read last. Index 0 is
+        ' strData needs at least 31 elements, because index 30 is read last. Index 0 is
         ' never read. CInt and CBool throw InvalidCastException on text that does not convert, so
         ' one bad field stops the whole row.
         gudtチェックボックス項目Data(intIndex).mintFlag = CInt(strData(1))                   '項目有効フラグ
@@ -45,19 +45,19 @@ Partial Public Class mFrmMT1502
         gudtチェックボックス項目Data(intIndex).mblnchkNm3Flag = CBool(strData(15))           '表示するかどうか
         gudtチェックボックス項目Data(intIndex).mintchkNm3_X = CInt(strData(16))              'ラベルの位置X
         gudtチェックボックス項目Data(intIndex).mintchkNm3_Y = CInt(strData(17))              'ラベルの位置Y
-        gudtチェックボックス項目Data(intIndex).mstrchkNm3 = CStr(strData(C_商品T))               'ラベルの内容
+        gudtチェックボックス項目Data(intIndex).mstrchkNm3 = CStr(strData(18))               'ラベルの内容
         gudtチェックボックス項目Data(intIndex).mblnchkNm4Flag = CBool(strData(19))           '表示するかどうか
         gudtチェックボックス項目Data(intIndex).mintchkNm4_X = CInt(strData(20))              'ラベルの位置X
-        gudtチェックボックス項目Data(intIndex).mintchkNm4_Y = CInt(strData(C_担当者F))           'ラベルの位置Y
-        gudtチェックボックス項目Data(intIndex).mstrchkNm4 = CStr(strData(C_担当者T))             'ラベルの内容
-        gudtチェックボックス項目Data(intIndex).mblnchkNm5Flag = CBool(strData(C_クラスF))            '表示するかどうか
-        gudtチェックボックス項目Data(intIndex).mintchkNm5_X = CInt(strData(C_クラスT))           'ラベルの位置X
-        gudtチェックボックス項目Data(intIndex).mintchkNm5_Y = CInt(strData(C_委託F))           'ラベルの位置Y
-        gudtチェックボックス項目Data(intIndex).mstrchkNm5 = CStr(strData(C_委託T))             'ラベルの内容
-        gudtチェックボックス項目Data(intIndex).mblnchkNm6Flag = CBool(strData(C_レポートF))          '表示するかどうか
+        gudtチェックボックス項目Data(intIndex).mintchkNm4_Y = CInt(strData(21))           'ラベルの位置Y
+        gudtチェックボックス項目Data(intIndex).mstrchkNm4 = CStr(strData(22))             'ラベルの内容
+        gudtチェックボックス項目Data(intIndex).mblnchkNm5Flag = CBool(strData(23))            '表示するかどうか
+        gudtチェックボックス項目Data(intIndex).mintchkNm5_X = CInt(strData(24))           'ラベルの位置X
+        gudtチェックボックス項目Data(intIndex).mintchkNm5_Y = CInt(strData(25))           'ラベルの位置Y
+        gudtチェックボックス項目Data(intIndex).mstrchkNm5 = CStr(strData(26))             'ラベルの内容
+        gudtチェックボックス項目Data(intIndex).mblnchkNm6Flag = CBool(strData(27))          '表示するかどうか
         gudtチェックボックス項目Data(intIndex).mintchkNm6_X = CInt(strData(28))          'ラベルの位置X
-        gudtチェックボックス項目Data(intIndex).mintchkNm6_Y = CInt(strData(C_レジF))          'ラベルの位置Y
-        gudtチェックボックス項目Data(intIndex).mstrchkNm6 = CStr(strData(C_レジT))           'ラベルの内容
+        gudtチェックボックス項目Data(intIndex).mintchkNm6_Y = CInt(strData(29))          'ラベルの位置Y
+        gudtチェックボックス項目Data(intIndex).mstrchkNm6 = CStr(strData(30))           'ラベルの内容
 
     End Sub
 #End Region
@@ -92,19 +92,19 @@ Partial Public Class mFrmMT1502
         gudtラジオボックス項目Data(intIndex).mblnchkNm3Flag = CBool(strData(15))           '表示するかどうか
         gudtラジオボックス項目Data(intIndex).mintchkNm3_X = CInt(strData(16))              'ラベルの位置X
         gudtラジオボックス項目Data(intIndex).mintchkNm3_Y = CInt(strData(17))              'ラベルの位置Y
-        gudtラジオボックス項目Data(intIndex).mstrchkNm3 = CStr(strData(C_商品T))               'ラベルの内容
+        gudtラジオボックス項目Data(intIndex).mstrchkNm3 = CStr(strData(18))               'ラベルの内容
         gudtラジオボックス項目Data(intIndex).mblnchkNm4Flag = CBool(strData(19))           '表示するかどうか
         gudtラジオボックス項目Data(intIndex).mintchkNm4_X = CInt(strData(20))              'ラベルの位置X
-        gudtラジオボックス項目Data(intIndex).mintchkNm4_Y = CInt(strData(C_担当者F))           'ラベルの位置Y
-        gudtラジオボックス項目Data(intIndex).mstrchkNm4 = CStr(strData(C_担当者T))             'ラベルの内容
-        gudtラジオボックス項目Data(intIndex).mblnchkNm5Flag = CBool(strData(C_クラスF))            '表示するかどうか
-        gudtラジオボックス項目Data(intIndex).mintchkNm5_X = CInt(strData(C_クラスT))           'ラベルの位置X
-        gudtラジオボックス項目Data(intIndex).mintchkNm5_Y = CInt(strData(C_委託F))           'ラベルの位置Y
-        gudtラジオボックス項目Data(intIndex).mstrchkNm5 = CStr(strData(C_委託T))             'ラベルの内容
-        gudtラジオボックス項目Data(intIndex).mblnchkNm6Flag = CBool(strData(C_レポートF))          '表示するかどうか
+        gudtラジオボックス項目Data(intIndex).mintchkNm4_Y = CInt(strData(21))           'ラベルの位置Y
+        gudtラジオボックス項目Data(intIndex).mstrchkNm4 = CStr(strData(22))             'ラベルの内容
+        gudtラジオボックス項目Data(intIndex).mblnchkNm5Flag = CBool(strData(23))            '表示するかどうか
+        gudtラジオボックス項目Data(intIndex).mintchkNm5_X = CInt(strData(24))           'ラベルの位置X
+        gudtラジオボックス項目Data(intIndex).mintchkNm5_Y = CInt(strData(25))           'ラベルの位置Y
+        gudtラジオボックス項目Data(intIndex).mstrchkNm5 = CStr(strData(26))             'ラベルの内容
+        gudtラジオボックス項目Data(intIndex).mblnchkNm6Flag = CBool(strData(27))          '表示するかどうか
         gudtラジオボックス項目Data(intIndex).mintchkNm6_X = CInt(strData(28))          'ラベルの位置X
-        gudtラジオボックス項目Data(intIndex).mintchkNm6_Y = CInt(strData(C_レジF))          'ラベルの位置Y
-        gudtラジオボックス項目Data(intIndex).mstrchkNm6 = CStr(strData(C_レジT))           'ラベルの内容
+        gudtラジオボックス項目Data(intIndex).mintchkNm6_Y = CInt(strData(29))          'ラベルの位置Y
+        gudtラジオボックス項目Data(intIndex).mstrchkNm6 = CStr(strData(30))           'ラベルの内容
 
     End Sub
 #End Region
@@ -139,7 +139,7 @@ Partial Public Class mFrmMT1502
         gudt項目Data(intIndex).mintNnsMaxByte = CInt(strData(15))             '入力最大バイト
         gudt項目Data(intIndex).mintCopyFlag = CInt(strData(16))               '項目コピーフラグ
         gudt項目Data(intIndex).mstrMemo1 = CStr(strData(17))                  '備考
-        gudt項目Data(intIndex).mstrMemo2 = CStr(strData(C_商品T))                 '備考
+        gudt項目Data(intIndex).mstrMemo2 = CStr(strData(18))                 '備考
     End Sub
 #End Region
 
@@ -214,21 +214,21 @@ Partial Public Class mFrmMT1502
         Select Case gobjCommDB.mintCSV_Write_Status
             Case 0
                 With gobjCommDB
-                    If .FncGET_MSG(C_レジF, C_レジF) = True Then
+                    If .FncGET_MSG(29, 29) = True Then
                         CntFP.mcntFPstrMsg = .mstrMsg_1
                     End If
                 End With
                 CntFP.cntsubFP_Disp(5)
             Case 1
                 With gobjCommDB
-                    If .FncGET_MSG(C_担当者F, C_担当者F) = True Then
+                    If .FncGET_MSG(21, 21) = True Then
                         CntFP.mcntFPstrMsg = .mstrMsg_1
                     End If
                     CntFP.cntsubFP_Disp(5)
                 End With
             Case 2
                 With gobjCommDB
-                    If .FncGET_MSG(C_クラスF, C_クラスF) = True Then
+                    If .FncGET_MSG(23, 23) = True Then
                         CntFP.mcntFPstrMsg = .mstrMsg_1
                     End If
                     CntFP.cntsubFP_Disp(5)
@@ -304,7 +304,7 @@ Partial Public Class mFrmMT1502
         '指定ファイル名重複確認”よろしいですか？”
         With gobjCommDB
             ' Message 26 is shown before the save dialog opens.
-            If .FncGET_MSG(C_委託T, C_委託T) = True Then
+            If .FncGET_MSG(26, 26) = True Then
                 CntFP.mcntFPstrMsg = .mstrMsg_1
             End If
         End With
@@ -332,7 +332,7 @@ Partial Public Class mFrmMT1502
                     If fncCSV_Write_Item() = True Then
                         '"CSVファイル書出し処理が終了しました。"
                         With gobjCommDB
-                            If .FncGET_MSG(C_レポートF, C_レポートF) = True Then
+                            If .FncGET_MSG(27, 27) = True Then
                                 CntFP.mcntFPstrMsg = .mstrMsg_1
                             End If
                         End With
@@ -345,14 +345,14 @@ Partial Public Class mFrmMT1502
             ' No file content is written for these.
             Case 1
                 With gobjCommDB
-                    If .FncGET_MSG(C_担当者F, C_担当者F) = True Then
+                    If .FncGET_MSG(21, 21) = True Then
                         CntFP.mcntFPstrMsg = .mstrMsg_1
                     End If
                     CntFP.cntsubFP_Disp(5)
                 End With
             Case 2
                 With gobjCommDB
-                    If .FncGET_MSG(C_担当者T, C_担当者T) = True Then
+                    If .FncGET_MSG(22, 22) = True Then
                         CntFP.mcntFPstrMsg = .mstrMsg_1
                     End If
                     CntFP.cntsubFP_Disp(5)

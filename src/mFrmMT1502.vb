@@ -99,10 +99,9 @@ Partial Public Class mFrmMT1502
     ''' </summary>
     Private cntTextBox(mintMax_項目) As TextBox
     ''' <summary>
-    ''' The upper bound is C_委託F - 1, which is 24, giving indices 0 to 24. Changing C_委託F resizes
-    ''' this array.
+    ''' Indices 0 to 24: the function keys F1 to F24.
     ''' </summary>
-    Private Fkey(C_委託F - 1) As Boolean
+    Private Fkey(24) As Boolean
     Private mblnChk_Cancel As Boolean
     Private mblnERR_On As Boolean
     Private mblnFButton_On As Boolean
