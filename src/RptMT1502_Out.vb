@@ -502,7 +502,7 @@ Public Class RptMT1502_Out
 
     End Sub
 
-    Private Sub RptMT1502_Out2_FetchData(ByVal sender As System.Object, ByVal eArgs As DataDynamics.ActiveReports.ActiveReport.FetchEventArgs) Handles Me.FetchData
+    Private Sub RptMT1502_Out_FetchData(ByVal sender As System.Object, ByVal eArgs As DataDynamics.ActiveReports.ActiveReport.FetchEventArgs) Handles Me.FetchData
         '==========================================================================================
         '   機能：明細項目設定
         '   引数：無し

@@ -16,9 +16,9 @@ Partial Public Class mFrmMT1502
     Private Sub cbo分類To_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo分類To.SelectionChangeCommitted
         ' SelectedIndex is used directly as a row number of gdtbBunri, so the combo items must
         ' follow its row order.
-        Dim drSyoh As DataRow = gdtbBunri.Rows(cbo分類To.SelectedIndex)
-        txt分類To.Text = Format(CInt(drSyoh.Item("CD")), "###0")
-        lbl分類NmTo.Text = CStr(drSyoh.Item("NM"))
+        Dim drBunri As DataRow = gdtbBunri.Rows(cbo分類To.SelectedIndex)
+        txt分類To.Text = Format(CInt(drBunri.Item("CD")), "###0")
+        lbl分類NmTo.Text = CStr(drBunri.Item("NM"))
         txt分類To.Focus()
     End Sub
 
@@ -608,9 +608,9 @@ Partial Public Class mFrmMT1502
     Private Sub cbo店舗From_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo店舗From.SelectionChangeCommitted
         ' SelectedIndex indexes gdtbTenpo directly. The store combos are not refilled on
         ' drop-down, so they must already match the table order.
-        Dim drSyoh As DataRow = gdtbTenpo.Rows(cbo店舗From.SelectedIndex)
-        txt店舗From.Text = Format(CInt(drSyoh.Item("CD")), "####0")
-        lbl店舗NmFrom.Text = drSyoh.Item("NM")
+        Dim drTenpo As DataRow = gdtbTenpo.Rows(cbo店舗From.SelectedIndex)
+        txt店舗From.Text = Format(CInt(drTenpo.Item("CD")), "####0")
+        lbl店舗NmFrom.Text = drTenpo.Item("NM")
         If gudt項目Data(CInt(gudtKmTo.店舗)).mintCopyFlag = 1 Then
             txt店舗To.Text = txt店舗From.Text
             lbl店舗NmTo.Text = lbl店舗NmFrom.Text
@@ -618,9 +618,9 @@ Partial Public Class mFrmMT1502
     End Sub
 
     Private Sub cbo店舗To_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo店舗To.SelectionChangeCommitted
-        Dim drSyoh As DataRow = gdtbTenpo.Rows(cbo店舗To.SelectedIndex)
-        txt店舗To.Text = Format(CInt(drSyoh.Item("CD")), "####0")
-        lbl店舗NmTo.Text = drSyoh.Item("NM")
+        Dim drTenpo As DataRow = gdtbTenpo.Rows(cbo店舗To.SelectedIndex)
+        txt店舗To.Text = Format(CInt(drTenpo.Item("CD")), "####0")
+        lbl店舗NmTo.Text = drTenpo.Item("NM")
     End Sub
 
 #Region "仕入先名取得"

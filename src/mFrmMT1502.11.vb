@@ -127,13 +127,13 @@ Partial Public Class mFrmMT1502
 
     Private Sub cbo得意先From_SelectionChangeCommitted(sender As Object, e As System.EventArgs) Handles cbo得意先From.SelectionChangeCommitted
 
-        Dim wTanto As DataRow
+        Dim wKmf As DataRow
         ' SelectedIndex is used as a row index, so the combo items must be in the same order as
         ' the rows of gdtbKmf.
-        wTanto = gdtbKmf.Rows(cbo得意先From.SelectedIndex)
+        wKmf = gdtbKmf.Rows(cbo得意先From.SelectedIndex)
         ' The "#...0" format drops leading zeros but still shows 0 as "0".
-        txt得意先From.Text = Format(CLng(wTanto("CD")), "################0")
-        lbl得意先NmFrom.Text = CStr(wTanto("NM"))
+        txt得意先From.Text = Format(CLng(wKmf("CD")), "################0")
+        lbl得意先NmFrom.Text = CStr(wKmf("NM"))
         ' With the copy option on, picking From also fills To, which makes a one-code range.
         If gudt項目Data(10).mintCopyFlag = 1 Then
             txt得意先To.Text = txt得意先From.Text
@@ -143,10 +143,10 @@ Partial Public Class mFrmMT1502
 
     Private Sub cbo得意先To_SelectionChangeCommitted(sender As Object, e As System.EventArgs) Handles cbo得意先to.SelectionChangeCommitted
 
-        Dim wTanto As DataRow
-        wTanto = gdtbKmf.Rows(cbo得意先to.SelectedIndex)
-        txt得意先To.Text = Format(CLng(wTanto("CD")), "################0")
-        lbl得意先NmTo.Text = CStr(wTanto("NM"))
+        Dim wKmf As DataRow
+        wKmf = gdtbKmf.Rows(cbo得意先to.SelectedIndex)
+        txt得意先To.Text = Format(CLng(wKmf("CD")), "################0")
+        lbl得意先NmTo.Text = CStr(wKmf("NM"))
     End Sub
 
     ''' <summary>

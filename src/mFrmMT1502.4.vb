@@ -178,7 +178,7 @@ Partial Public Class mFrmMT1502
         End If
 
     End Sub
-    Private Sub FrmMT0707_KeyUp(sender As Object, e As KeyEventArgs) Handles Me.KeyUp
+    Private Sub FrmMT1502_KeyUp(sender As Object, e As KeyEventArgs) Handles Me.KeyUp
         '機能キーが離されたかをチェック
         If e.KeyCode = Keys.ShiftKey Then
             'SHIFT

@@ -477,52 +477,52 @@ Partial Public Class mFrmMT1502
 		' Tag is converted implicitly: a Tag of Nothing gives 0, and a non-numeric Tag throws.
 		mintTag = Me.ActiveControl.Tag
 
-		Dim qty回数 As Integer
+		Dim int項目 As Integer
 
 		' Tags come in pairs that map to item (tag + 1) \ 2, for example tag 7 or 8 maps to item
 		' 4. Any tag outside 1 to 24 leaves the index at 0.
 		Select Case mintTag
 
 			Case 1, 2
-				qty回数 = 1
+				int項目 = 1
 
 			Case 3, 4
-				qty回数 = 2
+				int項目 = 2
 
 			Case 5, 6
-				qty回数 = 3
+				int項目 = 3
 
 			Case 7, 8
-				qty回数 = 4
+				int項目 = 4
 
 			Case 9, 10
-				qty回数 = 5
+				int項目 = 5
 
 			Case 11, 12
-				qty回数 = 6
+				int項目 = 6
 
 			Case 13, 14
-				qty回数 = 7
+				int項目 = 7
 
 			Case 15, 16
-				qty回数 = 8
+				int項目 = 8
 
 			Case 17, 18
-				qty回数 = 9
+				int項目 = 9
 
 			Case 19, 20
-				qty回数 = 10
+				int項目 = 10
 
 			Case 21, 22
-				qty回数 = 11
+				int項目 = 11
 
 			Case 23, 24
-				qty回数 = 12
+				int項目 = 12
 
 		End Select
 
-		If gudt項目Data(qty回数).mintHome > 0 Then
-			subHome_Key_Down(qty回数)
+		If gudt項目Data(int項目).mintHome > 0 Then
+			subHome_Key_Down(int項目)
 		End If
 
 	End Sub

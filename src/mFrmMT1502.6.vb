@@ -334,13 +334,13 @@ Partial Public Class mFrmMT1502
 
 #End Region
 
-#Region "mclMCalenderFrom_DateSelected"
+#Region "mclMCalender_DateSelected"
     ''=========================================================================
-    ''　処理概要：月カレンダーIN処理 イベント｛mclMCalenderFrom_DateSelected｝
+    ''　処理概要：月カレンダーIN処理 イベント｛mclMCalender_DateSelected｝
     ''　機能説明：プロパティーSelectionEndにて選択した日付を設定する事が出来る
     ''=========================================================================
     '2007/04/02
-    Private Sub mclMCalenderFrom_DateSelected(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DateRangeEventArgs) Handles mclMCalender.DateSelected
+    Private Sub mclMCalender_DateSelected(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DateRangeEventArgs) Handles mclMCalender.DateSelected
 
         mclMCalender_Get()
 

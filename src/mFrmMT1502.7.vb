@@ -220,11 +220,11 @@ Partial Public Class mFrmMT1502
         ' When the check fails, gdtbSyohn is left exactly as it was.
         If FncSyohn_Home_Chk() = False Then Exit Sub
 
-        Dim intChinban As Integer = gFrmMs_Get.mintIn処理店舗
+        Dim intTenpo As Integer = gFrmMs_Get.mintIn処理店舗
         ' With the item flag 0 the whole 0 to 9999 range is used. With the To flag 0 a single code
         ' is used, as From = To = the From text. CInt throws if the box is empty or not numeric.
-        Dim intSyohn_From As Integer
-        Dim intSyohn_To As Integer
+        Dim intBumon_From As Integer
+        Dim intBumon_To As Integer
         Dim intBunrui_From As Integer
         Dim intBunrui_To As Integer
 
@@ -245,22 +245,22 @@ Partial Public Class mFrmMT1502
         '部門範囲設定
         If gudt項目Data(6).mintFlag = 0 Then
             ' The department bounds are built the same way and go in as the last two arguments.
-            intSyohn_From = 0
-            intSyohn_To = 9999
+            intBumon_From = 0
+            intBumon_To = 9999
         Else
             If gudt項目Data(6).mintToTxtFlag = 0 Then
-                intSyohn_From = CInt(txt部門From.Text)
-                intSyohn_To = CInt(txt部門From.Text)
+                intBumon_From = CInt(txt部門From.Text)
+                intBumon_To = CInt(txt部門From.Text)
             Else
-                intSyohn_From = CInt(txt部門From.Text)
-                intSyohn_To = CInt(txt部門To.Text)
+                intBumon_From = CInt(txt部門From.Text)
+                intBumon_To = CInt(txt部門To.Text)
             End If
         End If
 
         With gobjSyohn
             .mintKaisya = gintIni会社
-            .FncSQL_DataTable_Get_条件(gdtbSyohn, intChinban, intBunrui_From, intBunrui_To, _
-                                                intSyohn_From, intSyohn_To)
+            .FncSQL_DataTable_Get_条件(gdtbSyohn, intTenpo, intBunrui_From, intBunrui_To, _
+                                                intBumon_From, intBumon_To)
         End With
 
     End Sub
