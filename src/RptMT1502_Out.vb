@@ -419,7 +419,7 @@ Public Class RptMT1502_Out
         Call subヘッダー項目設定処理()
         '小計項目設定　★
 
-        If gudt項目Data(4).mintFlag = 1 Then
+        If gudt項目Data(pInitFile.大分類).mintFlag = pFlag.cFlag_ON Then
             Me.GrpFDBNRI.Visible = True
         End If
         Me.GrpFBUNRI.Visible = True
@@ -601,7 +601,7 @@ Public Class RptMT1502_Out
         ' The DBNRI code and name are filled only when item 4's flag is 1, the same condition that
         ' shows the DBNRI footer in DataInitialize. DBNRI_KEY above is set for every row
         ' regardless.
-        If gudt項目Data(4).mintFlag = 1 Then
+        If gudt項目Data(pInitFile.大分類).mintFlag = pFlag.cFlag_ON Then
             Fields("DBNRI").Value = Format(dr("DBNRI"), "###0")
             objNewUserKey_D2(0) = CInt(dr("DBNRI"))
 

@@ -27,7 +27,7 @@ Partial Public Class mFrmMT1502
         Dim strNm As String = ""
         ' A name is looked up only when the product item's mintFlag is 1. Otherwise, or for a code
         ' missing from gdtbSyohn, the result is "". Rows.Find needs a primary key on the table.
-        If gudt項目Data(CInt(gudtKmTo.商品)).mintFlag = 1 Then
+        If gudt項目Data(CInt(gudtKmTo.商品)).mintFlag = pFlag.cFlag_ON Then
             Dim objParam(0) As Object
             objParam(0) = intCd
             Dim drSelect As DataRow = gdtbSyohn.Rows.Find(objParam)
@@ -159,14 +159,14 @@ Partial Public Class mFrmMT1502
             ' Opened, the combo widens to 202 at posX + 152; closed, it shrinks to a 19-wide
             ' button at posX + 335. Both end at posX + 354 (152 + 202 = 335 + 19), so the list
             ' opens leftward from the button.
-            .SetBounds(gudt項目Data(CInt(gudtKmTo.商品)).mintPosX + C_Left_A, gudt項目Data(CInt(gudtKmTo.商品)).mintPosY, C_ComboBoxWidth, 20)
+            .SetBounds(gudt項目Data(CInt(gudtKmTo.商品)).mintPosX + C_Left_A, gudt項目Data(CInt(gudtKmTo.商品)).mintPosY, C_ComboBoxWidth, C_ComboBoxHeight)
             .MaxDropDownItems = 10
         End With
     End Sub
 
     Private Sub cbo商品From_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo商品From.DropDownClosed
         With cbo商品From
-            .SetBounds(gudt項目Data(CInt(gudtKmTo.商品)).mintPosX + C_Left_B, gudt項目Data(CInt(gudtKmTo.商品)).mintPosY, 19, 20)
+            .SetBounds(gudt項目Data(CInt(gudtKmTo.商品)).mintPosX + C_Left_B, gudt項目Data(CInt(gudtKmTo.商品)).mintPosY, C_ComboBoxWidth_Org, C_ComboBoxHeight)
             .Refresh()
             ' After the From list closes, focus moves on to the To text box.
             txt商品To.Focus()
@@ -178,14 +178,14 @@ Partial Public Class mFrmMT1502
         subGdtbSyohn_To_cbo商品()
         With cbo商品To
             ' Same alignment for To: 387 + 202 = 570 + 19 = 589.
-            .SetBounds(gudt項目Data(CInt(gudtKmTo.商品)).mintPosX + C_Left_D, gudt項目Data(CInt(gudtKmTo.商品)).mintPosY, C_ComboBoxWidth, 20)
+            .SetBounds(gudt項目Data(CInt(gudtKmTo.商品)).mintPosX + C_Left_D, gudt項目Data(CInt(gudtKmTo.商品)).mintPosY, C_ComboBoxWidth, C_ComboBoxHeight)
             .MaxDropDownItems = 10
         End With
     End Sub
 
     Private Sub cbo商品To_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo商品To.DropDownClosed
         With cbo商品To
-            .SetBounds(gudt項目Data(CInt(gudtKmTo.商品)).mintPosX + C_Left_E, gudt項目Data(CInt(gudtKmTo.商品)).mintPosY, 19, 20)
+            .SetBounds(gudt項目Data(CInt(gudtKmTo.商品)).mintPosX + C_Left_E, gudt項目Data(CInt(gudtKmTo.商品)).mintPosY, C_ComboBoxWidth_Org, C_ComboBoxHeight)
             .Refresh()
             ' Focus goes to txt商品To and then moves past it, so txt商品To gets a LostFocus and the
             ' range check runs against the value just picked.
@@ -288,8 +288,8 @@ Partial Public Class mFrmMT1502
             Call .sub基本Group_new()
             Call .subGroup_new()
 
-            .gPara基本(3).intGroup = 0
-            .gPara基本(6).intGroup = 1
+            .gPara基本(Frm集計明細.pDantai.lngTenpo).intGroup = 0
+            .gPara基本(Frm集計明細.pDantai.lngBumon).intGroup = 1
 
             ' Cleared before every ShowDialog, so rows from the previous pass are never merged a
             ' second time.
@@ -303,8 +303,8 @@ Partial Public Class mFrmMT1502
 
             Call .sub基本Group_new()
             Call .subGroup_new()
-            .gPara基本(3).intGroup = 0
-            .gPara基本(5).intGroup = 1
+            .gPara基本(Frm集計明細.pDantai.lngTenpo).intGroup = 0
+            .gPara基本(Frm集計明細.mFrm集計明細.抽出条件.分類).intGroup = 1
 
             .gudtOutTable_1.Clear()
             Call .ShowDialog()
@@ -316,8 +316,8 @@ Partial Public Class mFrmMT1502
 
             Call .sub基本Group_new()
             Call .subGroup_new()
-            .gPara基本(3).intGroup = 0
-            .gPara基本(4).intGroup = 1
+            .gPara基本(Frm集計明細.pDantai.lngTenpo).intGroup = 0
+            .gPara基本(Frm集計明細.mFrm集計明細.抽出条件.大分類).intGroup = 1
 
             .gudtOutTable_1.Clear()
             Call .ShowDialog()
@@ -329,7 +329,7 @@ Partial Public Class mFrmMT1502
 
             Call .sub基本Group_new()
             Call .subGroup_new()
-            .gPara基本(3).intGroup = 0
+            .gPara基本(Frm集計明細.pDantai.lngTenpo).intGroup = 0
 
             .gudtOutTable_1.Clear()
             Call .ShowDialog()
@@ -462,7 +462,7 @@ Partial Public Class mFrmMT1502
     Private Function fncTenpo_Nm_Get(ByVal intCd As Integer) As String
         Dim strNm As String = ""
         ' Same rule as the product lookup, using gdtbTenpo and an Integer code.
-        If gudt項目Data(CInt(gudtKmTo.店舗)).mintFlag = 1 Then
+        If gudt項目Data(CInt(gudtKmTo.店舗)).mintFlag = pFlag.cFlag_ON Then
             Dim objParam(0) As Object
             objParam(0) = intCd
             Dim drSelect As DataRow = gdtbTenpo.Rows.Find(objParam)
@@ -575,14 +575,14 @@ Partial Public Class mFrmMT1502
 
     Private Sub cbo店舗From_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo店舗From.DropDown
         With cbo店舗From
-            .SetBounds(gudt項目Data(CInt(gudtKmTo.店舗)).mintPosX + C_Left_A, gudt項目Data(CInt(gudtKmTo.店舗)).mintPosY, C_ComboBoxWidth, 20)
+            .SetBounds(gudt項目Data(CInt(gudtKmTo.店舗)).mintPosX + C_Left_A, gudt項目Data(CInt(gudtKmTo.店舗)).mintPosY, C_ComboBoxWidth, C_ComboBoxHeight)
             .MaxDropDownItems = 10
         End With
     End Sub
 
     Private Sub cbo店舗From_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo店舗From.DropDownClosed
         With cbo店舗From
-            .SetBounds(gudt項目Data(CInt(gudtKmTo.店舗)).mintPosX + C_Left_B, gudt項目Data(CInt(gudtKmTo.店舗)).mintPosY, 19, 20)
+            .SetBounds(gudt項目Data(CInt(gudtKmTo.店舗)).mintPosX + C_Left_B, gudt項目Data(CInt(gudtKmTo.店舗)).mintPosY, C_ComboBoxWidth_Org, C_ComboBoxHeight)
             .Refresh()
             txt店舗To.Focus()
         End With
@@ -590,14 +590,14 @@ Partial Public Class mFrmMT1502
 
     Private Sub cbo店舗To_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo店舗To.DropDown
         With cbo店舗To
-            .SetBounds(gudt項目Data(CInt(gudtKmTo.店舗)).mintPosX + C_Left_D, gudt項目Data(CInt(gudtKmTo.店舗)).mintPosY, C_ComboBoxWidth, 20)
+            .SetBounds(gudt項目Data(CInt(gudtKmTo.店舗)).mintPosX + C_Left_D, gudt項目Data(CInt(gudtKmTo.店舗)).mintPosY, C_ComboBoxWidth, C_ComboBoxHeight)
             .MaxDropDownItems = 10
         End With
     End Sub
 
     Private Sub cbo店舗To_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo店舗To.DropDownClosed
         With cbo店舗To
-            .SetBounds(gudt項目Data(CInt(gudtKmTo.店舗)).mintPosX + C_Left_E, gudt項目Data(CInt(gudtKmTo.店舗)).mintPosY, 19, 20)
+            .SetBounds(gudt項目Data(CInt(gudtKmTo.店舗)).mintPosX + C_Left_E, gudt項目Data(CInt(gudtKmTo.店舗)).mintPosY, C_ComboBoxWidth_Org, C_ComboBoxHeight)
             .Refresh()
             ' Same as the product To list: moving past txt店舗To runs its range check.
             txt店舗To.Focus()
@@ -627,7 +627,7 @@ Partial Public Class mFrmMT1502
     Private Function fnckmf_Nm_Get(ByVal intCd As Long) As String
         Dim strNm As String = ""
         ' Same rule, keyed on the 仕入先 item's mintFlag and gdtbKmf.
-        If gudt項目Data(CInt(gudtKmTo.仕入先)).mintFlag = 1 Then
+        If gudt項目Data(CInt(gudtKmTo.仕入先)).mintFlag = pFlag.cFlag_ON Then
             Dim objParam(0) As Object
             objParam(0) = intCd
             Dim drSelect As DataRow = gdtbKmf.Rows.Find(objParam)

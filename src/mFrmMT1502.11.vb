@@ -28,7 +28,7 @@ Partial Public Class mFrmMT1502
             ' counted as an error.
             If txt得意先To.Text = vbNullString Then
                 '----<NULLは認めない>----
-                txt得意先To.Text = gudt項目Data(10).mlngInitTo
+                txt得意先To.Text = gudt項目Data(C_得意先).mlngInitTo
                 lbl得意先NmTo.Text = fnckmf_Nm_Get(CLng(txt得意先To.Text))
                 mblnERR_On = True       '///　フィールドエラーフラグ
             Else
@@ -76,7 +76,7 @@ Partial Public Class mFrmMT1502
     Private Sub txt得意先From_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles txt得意先From.KeyDown
 
 
-        If gudt項目Data(10).mintCopyFlag = 1 AndAlso e.KeyCode = Keys.Enter Then
+        If gudt項目Data(C_得意先).mintCopyFlag = 1 AndAlso e.KeyCode = Keys.Enter Then
             If txt得意先From.Text = String.Empty Then Exit Sub
             If txt得意先From.Text = "0" Then Exit Sub
             mblnFromTo = True
@@ -85,7 +85,7 @@ Partial Public Class mFrmMT1502
     End Sub
 
     Private Sub lbl得意先_MouseClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles lbl得意先.MouseClick
-        If gudt項目Data(10).mintToTxtFlag = 1 Then Exit Sub
+        If gudt項目Data(C_得意先).mintToTxtFlag = 1 Then Exit Sub
         Call subタグ処理()
     End Sub
 
@@ -93,7 +93,7 @@ Partial Public Class mFrmMT1502
 
         ' While its list is open the combo widens to C_ComboBoxWidth and moves over the text box.
         ' For example, mintPosX 10 puts it at 162.
-        cbo得意先From.SetBounds(gudt項目Data(10).mintPosX + C_Left_A, gudt項目Data(10).mintPosY, C_ComboBoxWidth, 20)
+        cbo得意先From.SetBounds(gudt項目Data(C_得意先).mintPosX + C_Left_A, gudt項目Data(C_得意先).mintPosY, C_ComboBoxWidth, C_ComboBoxHeight)
         cbo得意先From.MaxDropDownItems = 10
 
     End Sub
@@ -102,7 +102,7 @@ Partial Public Class mFrmMT1502
 
         ' When the list closes it shrinks back to the 19-pixel button beside the text box. For
         ' example, mintPosX 10 puts it at 345.
-        cbo得意先From.SetBounds(gudt項目Data(10).mintPosX + C_Left_B, gudt項目Data(10).mintPosY, 19, 20)
+        cbo得意先From.SetBounds(gudt項目Data(C_得意先).mintPosX + C_Left_B, gudt項目Data(C_得意先).mintPosY, C_ComboBoxWidth_Org, C_ComboBoxHeight)
         cbo得意先From.Refresh()
         txt得意先To.Focus()
 
@@ -110,14 +110,14 @@ Partial Public Class mFrmMT1502
 
     Private Sub cbo得意先To_DropDown(sender As Object, e As System.EventArgs) Handles cbo得意先to.DropDown
 
-        cbo得意先to.SetBounds(gudt項目Data(10).mintPosX + C_Left_D, gudt項目Data(10).mintPosY, C_ComboBoxWidth, 20)
+        cbo得意先to.SetBounds(gudt項目Data(C_得意先).mintPosX + C_Left_D, gudt項目Data(C_得意先).mintPosY, C_ComboBoxWidth, C_ComboBoxHeight)
         cbo得意先to.MaxDropDownItems = 10
 
     End Sub
 
     Private Sub cbo得意先To_DropDownClosed(sender As Object, e As System.EventArgs) Handles cbo得意先to.DropDownClosed
 
-        cbo得意先to.SetBounds(gudt項目Data(10).mintPosX + C_Left_E, gudt項目Data(10).mintPosY, 19, 20)
+        cbo得意先to.SetBounds(gudt項目Data(C_得意先).mintPosX + C_Left_E, gudt項目Data(C_得意先).mintPosY, C_ComboBoxWidth_Org, C_ComboBoxHeight)
         cbo得意先to.Refresh()
         txt得意先To.Focus()
         ' Focus goes to To and then one tab stop on, so choosing a To item leaves the range.
@@ -135,7 +135,7 @@ Partial Public Class mFrmMT1502
         txt得意先From.Text = Format(CLng(wKmf("CD")), "################0")
         lbl得意先NmFrom.Text = CStr(wKmf("NM"))
         ' With the copy option on, picking From also fills To, which makes a one-code range.
-        If gudt項目Data(10).mintCopyFlag = 1 Then
+        If gudt項目Data(C_得意先).mintCopyFlag = 1 Then
             txt得意先To.Text = txt得意先From.Text
             lbl得意先NmTo.Text = lbl得意先NmFrom.Text
         End If
@@ -158,7 +158,7 @@ Partial Public Class mFrmMT1502
         Dim objRow() As Object = New Object(0) {}
         Dim drwDataRow As DataRow
         fncTanto_Nm_Get = ""
-        If gudt項目Data(11).mintFlag = 1 Then
+        If gudt項目Data(C_担当者).mintFlag = pFlag.cFlag_ON Then
             objRow(0) = intCd
             drwDataRow = gdtbTanto.Rows.Find(objRow)
             If Not drwDataRow Is Nothing Then
@@ -304,14 +304,14 @@ Partial Public Class mFrmMT1502
 
     Private Sub cbo担当者From_DropDown(sender As Object, e As System.EventArgs) Handles cbo担当者From.DropDown
 
-        cbo担当者From.SetBounds(gudt項目Data(4).mintPosX + C_Left_A, gudt項目Data(4).mintPosY, C_ComboBoxWidth, 20)
+        cbo担当者From.SetBounds(gudt項目Data(4).mintPosX + C_Left_A, gudt項目Data(4).mintPosY, C_ComboBoxWidth, C_ComboBoxHeight)
         cbo担当者From.MaxDropDownItems = 10
 
     End Sub
 
     Private Sub cbo担当者From_DropDownClosed(sender As Object, e As System.EventArgs) Handles cbo担当者From.DropDownClosed
 
-        cbo担当者From.SetBounds(gudt項目Data(4).mintPosX + C_Left_B, gudt項目Data(4).mintPosY, 19, 20)
+        cbo担当者From.SetBounds(gudt項目Data(4).mintPosX + C_Left_B, gudt項目Data(4).mintPosY, C_ComboBoxWidth_Org, C_ComboBoxHeight)
         cbo担当者From.Refresh()
         txt担当者To.Focus()
 
@@ -319,14 +319,14 @@ Partial Public Class mFrmMT1502
 
     Private Sub cbo担当者To_DropDown(sender As Object, e As System.EventArgs) Handles cbo担当者To.DropDown
 
-        cbo担当者To.SetBounds(gudt項目Data(4).mintPosX + C_Left_D, gudt項目Data(4).mintPosY, C_ComboBoxWidth, 20)
+        cbo担当者To.SetBounds(gudt項目Data(4).mintPosX + C_Left_D, gudt項目Data(4).mintPosY, C_ComboBoxWidth, C_ComboBoxHeight)
         cbo担当者To.MaxDropDownItems = 10
 
     End Sub
 
     Private Sub cbo担当者To_DropDownClosed(sender As Object, e As System.EventArgs) Handles cbo担当者To.DropDownClosed
 
-        cbo担当者To.SetBounds(gudt項目Data(4).mintPosX + C_Left_E, gudt項目Data(4).mintPosY, 19, 20)
+        cbo担当者To.SetBounds(gudt項目Data(4).mintPosX + C_Left_E, gudt項目Data(4).mintPosY, C_ComboBoxWidth_Org, C_ComboBoxHeight)
         cbo担当者To.Refresh()
         txt担当者To.Focus()
         SelectNextControl(Me.ActiveControl, True, True, True, True)
@@ -500,7 +500,7 @@ Partial Public Class mFrmMT1502
         lbl年月から.Visible = False
         txt年月To.Visible = False
         cbo年月To.Visible = False
-        If gudt項目Data(2).mintNoteFlag = 0 Then
+        If gudt項目Data(C_年月).mintNoteFlag = 0 Then
             lbl年月NmFrom.Visible = False
             lbl年月NmTo.Visible = False
         End If
@@ -511,7 +511,7 @@ Partial Public Class mFrmMT1502
         lbl日付から.Visible = False
         txt日付To.Visible = False
         cbo日付To.Visible = False
-        If gudt項目Data(3).mintNoteFlag = 0 Then
+        If gudt項目Data(C_日付).mintNoteFlag = 0 Then
             lbl日付NmFrom.Visible = True
             lbl日付NmTo.Visible = False
         End If
@@ -541,7 +541,7 @@ Partial Public Class mFrmMT1502
         lbl年月から.Visible = True
         txt年月To.Visible = True
         cbo年月To.Visible = True
-        If gudt項目Data(2).mintNoteFlag = 0 Then
+        If gudt項目Data(C_年月).mintNoteFlag = 0 Then
             lbl年月NmFrom.Visible = True
             lbl年月NmTo.Visible = True
         End If
@@ -552,7 +552,7 @@ Partial Public Class mFrmMT1502
         lbl日付から.Visible = True
         txt日付To.Visible = True
         cbo日付To.Visible = True
-        If gudt項目Data(3).mintNoteFlag = 0 Then
+        If gudt項目Data(C_日付).mintNoteFlag = 0 Then
             lbl日付NmFrom.Visible = True
             lbl日付NmTo.Visible = True
         End If
@@ -568,7 +568,7 @@ Partial Public Class mFrmMT1502
         'yyyy/MM⇒数値
         Call subSYyyyMm_To_SDate()
         ' When To is not entered on its own, the end month mirrors the start month.
-        If gudt項目Data(2).mintToTxtFlag = 0 Then txt年月To.Text = txt年月From.Text
+        If gudt項目Data(C_年月).mintToTxtFlag = 0 Then txt年月To.Text = txt年月From.Text
         'yyyy/MM⇒数値
         Call subEYyyyMm_To_EDate()
     End Sub

@@ -28,18 +28,18 @@ Partial Public Class mFrmMT1502
         chk1_1.Checked = True   '部門計にチェックを入れる
         rbn1_1.Checked = True   '帳票タイプにチェックを入れる
 
-        If gudt項目Data(1).mintFlag = 1 Then      '処理ID=1で店舗使用のとき
-            ' With 99999, both ends of the store range come from gudt項目Data(1), and the range
+        If gudt項目Data(C_店舗).mintFlag = pFlag.cFlag_ON Then      '処理ID=1で店舗使用のとき
+            ' With 99999, both ends of the store range come from gudt項目Data(C_店舗), and the range
             ' checkbox follows mintToTxtFlag. With any other value, only the From box gets
             ' that store, and the range checkbox is cleared.
             If gintIni処理店舗 = 99999 Then
-                CType(Me.txt店舗From, System.Windows.Forms.TextBox).Text = gudt項目Data(1).mlngInitFrom
-                CType(Me.txt店舗To, System.Windows.Forms.TextBox).Text = gudt項目Data(1).mlngInitTo
+                CType(Me.txt店舗From, System.Windows.Forms.TextBox).Text = gudt項目Data(C_店舗).mlngInitFrom
+                CType(Me.txt店舗To, System.Windows.Forms.TextBox).Text = gudt項目Data(C_店舗).mlngInitTo
                 '店舗名表示
                 Me.lbl店舗NmFrom.Text = fncTenpo_Nm_Get(CType(Me.txt店舗From, System.Windows.Forms.TextBox).Text)
                 Me.lbl店舗NmTo.Text = fncTenpo_Nm_Get(CType(Me.txt店舗To, System.Windows.Forms.TextBox).Text)
                 ' 1 means the store field is a range, so the range checkbox is ticked.
-                If gudt項目Data(1).mintToTxtFlag = 1 Then '店舗範囲指定
+                If gudt項目Data(C_店舗).mintToTxtFlag = 1 Then '店舗範囲指定
                     Me.chk1_2.Checked = True
                 Else
                     Me.chk1_2.Checked = False
@@ -66,14 +66,14 @@ Partial Public Class mFrmMT1502
         gobj日付管理.mint期首 = gint期首
         gobj日付管理.mint締日 = gint締日
 
-        If gudt項目Data(2).mintFlag = 1 Then       '処理ID=1で、項目「日付」の使用フラグが1のとき
+        If gudt項目Data(C_年月).mintFlag = pFlag.cFlag_ON Then       '処理ID=1で、項目「日付」の使用フラグが1のとき
 
             '年月前月日作成
             subSYyyyMm_To_SDate()
 
             ' With a single-value setting, To copies From before subEYyyyMm_To_EDate is
             ' called, so both calls see the same month.
-            If gudt項目Data(2).mintToTxtFlag = 0 Then  '範囲が１つ（年月範囲）の時
+            If gudt項目Data(C_年月).mintToTxtFlag = 0 Then  '範囲が１つ（年月範囲）の時
                 Me.txt年月To.Text = Me.txt年月From.Text
             End If
 
@@ -89,58 +89,58 @@ Partial Public Class mFrmMT1502
         End If
 
         '大分類
-        Me.txt大分類From.Text = CType(gudt項目Data(4).mlngInitFrom, String)
-        Me.txt大分類To.Text = CType(gudt項目Data(4).mlngInitTo, String)
+        Me.txt大分類From.Text = CType(gudt項目Data(C_大分).mlngInitFrom, String)
+        Me.txt大分類To.Text = CType(gudt項目Data(C_大分).mlngInitTo, String)
 
         '分類
-        Me.txt分類From.Text = CType(gudt項目Data(5).mlngInitFrom, String)
-        Me.txt分類To.Text = CType(gudt項目Data(5).mlngInitTo, String)
+        Me.txt分類From.Text = CType(gudt項目Data(C_分類).mlngInitFrom, String)
+        Me.txt分類To.Text = CType(gudt項目Data(C_分類).mlngInitTo, String)
 
         '部門
-        Me.txt部門From.Text = CType(gudt項目Data(6).mlngInitFrom, String)
-        Me.txt部門To.Text = CType(gudt項目Data(6).mlngInitTo, String)
+        Me.txt部門From.Text = CType(gudt項目Data(C_部門).mlngInitFrom, String)
+        Me.txt部門To.Text = CType(gudt項目Data(C_部門).mlngInitTo, String)
 
         '仕入先
-        Me.txt仕入先From.Text = CType(gudt項目Data(7).mlngInitFrom, String)
-        Me.txt仕入先To.Text = CType(gudt項目Data(7).mlngInitTo, String)
+        Me.txt仕入先From.Text = CType(gudt項目Data(C_仕入先).mlngInitFrom, String)
+        Me.txt仕入先To.Text = CType(gudt項目Data(C_仕入先).mlngInitTo, String)
 
         'メーカー
-        Me.txtメーカーFrom.Text = CType(gudt項目Data(8).mlngInitFrom, String)
-        Me.txtメーカーTo.Text = CType(gudt項目Data(8).mlngInitTo, String)
+        Me.txtメーカーFrom.Text = CType(gudt項目Data(C_メーカー).mlngInitFrom, String)
+        Me.txtメーカーTo.Text = CType(gudt項目Data(C_メーカー).mlngInitTo, String)
 
         '商品
-        Me.txt商品From.Text = CType(gudt項目Data(9).mlngInitFrom, String)
-        Me.txt商品To.Text = CType(gudt項目Data(9).mlngInitTo, String)
+        Me.txt商品From.Text = CType(gudt項目Data(C_商品).mlngInitFrom, String)
+        Me.txt商品To.Text = CType(gudt項目Data(C_商品).mlngInitTo, String)
 
         '得意先
-        Me.txt得意先From.Text = CType(gudt項目Data(10).mlngInitFrom, String)
-        Me.txt得意先To.Text = CType(gudt項目Data(10).mlngInitTo, String)
+        Me.txt得意先From.Text = CType(gudt項目Data(C_得意先).mlngInitFrom, String)
+        Me.txt得意先To.Text = CType(gudt項目Data(C_得意先).mlngInitTo, String)
 
         '担当者
-        Me.txt担当者From.Text = CType(gudt項目Data(11).mlngInitFrom, String)
-        Me.txt担当者To.Text = CType(gudt項目Data(11).mlngInitTo, String)
+        Me.txt担当者From.Text = CType(gudt項目Data(C_担当者).mlngInitFrom, String)
+        Me.txt担当者To.Text = CType(gudt項目Data(C_担当者).mlngInitTo, String)
 
         'クラス
-        Me.txtクラスFrom.Text = CType(gudt項目Data(12).mlngInitFrom, String)
-        Me.txtクラスTo.Text = CType(gudt項目Data(12).mlngInitTo, String)
+        Me.txtクラスFrom.Text = CType(gudt項目Data(C_クラス).mlngInitFrom, String)
+        Me.txtクラスTo.Text = CType(gudt項目Data(C_クラス).mlngInitTo, String)
 
         '委託
-        Me.txt委託From.Text = CType(gudt項目Data(13).mlngInitFrom, String)
-        Me.txt委託To.Text = CType(gudt項目Data(13).mlngInitTo, String)
+        Me.txt委託From.Text = CType(gudt項目Data(C_委託).mlngInitFrom, String)
+        Me.txt委託To.Text = CType(gudt項目Data(C_委託).mlngInitTo, String)
 
         'レポート
-        Me.txtレポートFrom.Text = CType(gudt項目Data(14).mlngInitFrom, String)
-        Me.txtレポートTo.Text = CType(gudt項目Data(14).mlngInitTo, String)
+        Me.txtレポートFrom.Text = CType(gudt項目Data(C_レポート).mlngInitFrom, String)
+        Me.txtレポートTo.Text = CType(gudt項目Data(C_レポート).mlngInitTo, String)
 
         'レジ
-        Me.txtレジFrom.Text = CType(gudt項目Data(15).mlngInitFrom, String)
-        Me.txtレジTo.Text = CType(gudt項目Data(15).mlngInitTo, String)
+        Me.txtレジFrom.Text = CType(gudt項目Data(C_レジ).mlngInitFrom, String)
+        Me.txtレジTo.Text = CType(gudt項目Data(C_レジ).mlngInitTo, String)
 
 
         '********************************************************************************
         '        大分類Initialize
         '********************************************************************************
-        If gudt項目Data(4).mintFlag = 1 Then      '処理ID=1で大分類使用のとき
+        If gudt項目Data(C_大分).mintFlag = pFlag.cFlag_ON Then      '処理ID=1で大分類使用のとき
 
             ' Name lookups run after the boxes are filled, because they read the box text.
             Me.lbl大分類NmFrom.Text = fncDbnri_Nm_Get(CType(Me.txt大分類From, System.Windows.Forms.TextBox).Text)
@@ -149,7 +149,7 @@ Partial Public Class mFrmMT1502
         '********************************************************************************
         '        分類Initialize
         '********************************************************************************
-        If gudt項目Data(5).mintFlag = 1 Then      '処理ID=1で分類使用のとき
+        If gudt項目Data(C_分類).mintFlag = pFlag.cFlag_ON Then      '処理ID=1で分類使用のとき
 
             Me.lbl分類NmFrom.Text = fncBunri_Nm_Get(CType(Me.txt分類From, System.Windows.Forms.TextBox).Text)
             Me.lbl分類NmTo.Text = fncBunri_Nm_Get(CType(Me.txt分類To, System.Windows.Forms.TextBox).Text)
@@ -158,7 +158,7 @@ Partial Public Class mFrmMT1502
         '********************************************************************************
         '        部門Initialize
         '********************************************************************************
-        If gudt項目Data(6).mintFlag = 1 Then      '処理ID=1で部門使用のとき
+        If gudt項目Data(C_部門).mintFlag = pFlag.cFlag_ON Then      '処理ID=1で部門使用のとき
 
             Me.lbl部門NmFrom.Text = fncBumon_Nm_Get(CType(Me.txt部門From, System.Windows.Forms.TextBox).Text)
             Me.lbl部門NmTo.Text = fncBumon_Nm_Get(CType(Me.txt部門To, System.Windows.Forms.TextBox).Text)
@@ -167,7 +167,7 @@ Partial Public Class mFrmMT1502
         '********************************************************************************
         '        仕入先Initialize
         '********************************************************************************
-        If gudt項目Data(7).mintFlag = 1 Then      '処理ID=1で仕入先使用のとき
+        If gudt項目Data(C_仕入先).mintFlag = pFlag.cFlag_ON Then      '処理ID=1で仕入先使用のとき
 
             Me.lbl仕入先NmFrom.Text = fncSiire_Nm_Get(CType(Me.txt仕入先From, System.Windows.Forms.TextBox).Text)
             Me.lbl仕入先NmTo.Text = fncSiire_Nm_Get(CType(Me.txt仕入先To, System.Windows.Forms.TextBox).Text)
@@ -177,7 +177,7 @@ Partial Public Class mFrmMT1502
         '********************************************************************************
         '        メーカーInitialize
         '********************************************************************************
-        If gudt項目Data(8).mintFlag = 1 Then      '処理ID=1でメーカー使用のとき
+        If gudt項目Data(C_メーカー).mintFlag = pFlag.cFlag_ON Then      '処理ID=1でメーカー使用のとき
 
             Me.lblメーカーNmFrom.Text = fncmaker_Nm_Get(CType(Me.txtメーカーFrom, System.Windows.Forms.TextBox).Text)
             Me.lblメーカーNmTo.Text = fncmaker_Nm_Get(CType(Me.txtメーカーTo, System.Windows.Forms.TextBox).Text)
@@ -186,7 +186,7 @@ Partial Public Class mFrmMT1502
         '********************************************************************************
         '        商品Initialize
         '********************************************************************************
-        If gudt項目Data(9).mintFlag = 1 Then      '処理ID=1で商品使用のとき
+        If gudt項目Data(C_商品).mintFlag = pFlag.cFlag_ON Then      '処理ID=1で商品使用のとき
 
             Me.lbl商品NmFrom.Text = fncSyohn_Nm_Get(CType(Me.txt商品From, System.Windows.Forms.TextBox).Text)
             Me.lbl商品NmTo.Text = fncSyohn_Nm_Get(CType(Me.txt商品To, System.Windows.Forms.TextBox).Text)
@@ -196,7 +196,7 @@ Partial Public Class mFrmMT1502
         '********************************************************************************
         '        得意先Initialize
         '********************************************************************************
-        If gudt項目Data(10).mintFlag = 1 Then      '処理ID=1で得意先使用のとき
+        If gudt項目Data(C_得意先).mintFlag = pFlag.cFlag_ON Then      '処理ID=1で得意先使用のとき
 
             Me.lbl得意先NmFrom.Text = fnckmf_Nm_Get(CType(Me.txt得意先From, System.Windows.Forms.TextBox).Text)
             Me.lbl得意先NmTo.Text = fnckmf_Nm_Get(CType(Me.txt得意先To, System.Windows.Forms.TextBox).Text)
@@ -205,7 +205,7 @@ Partial Public Class mFrmMT1502
         '********************************************************************************
         '        担当者Initialize
         '********************************************************************************
-        If gudt項目Data(11).mintFlag = 1 Then      '処理ID=1で担当者使用のとき
+        If gudt項目Data(C_担当者).mintFlag = pFlag.cFlag_ON Then      '処理ID=1で担当者使用のとき
 
             Me.lbl担当者NmFrom.Text = fncTanto_Nm_Get(CType(Me.txt担当者From, System.Windows.Forms.TextBox).Text)
             Me.lbl担当者NmTo.Text = fncTanto_Nm_Get(CType(Me.txt担当者To, System.Windows.Forms.TextBox).Text)
@@ -214,7 +214,7 @@ Partial Public Class mFrmMT1502
         '********************************************************************************
         '        クラスInitialize
         '********************************************************************************
-        If gudt項目Data(12).mintFlag = 1 Then      '処理ID=1でクラス使用のとき
+        If gudt項目Data(C_クラス).mintFlag = pFlag.cFlag_ON Then      '処理ID=1でクラス使用のとき
 
             Me.lblクラスNmFrom.Text = fncclass_Nm_Get(CType(Me.txtクラスFrom, System.Windows.Forms.TextBox).Text)
             Me.lblクラスNmTo.Text = fncclass_Nm_Get(CType(Me.txtクラスTo, System.Windows.Forms.TextBox).Text)
@@ -223,14 +223,14 @@ Partial Public Class mFrmMT1502
         Me.mclMCalender.Visible = False         'カレンダー非表示
 
         '各画面測モジュールから、Fキーの状態と、ボタンに表示されるテキストをセットする
-        Me.Fkey(1) = True
-        Me.Fkey(3) = True
-        Me.Fkey(5) = True
-        Me.Fkey(6) = True
-        Me.Fkey(7) = True
-        Me.Fkey(8) = True
-        Me.Fkey(13) = True
-        Me.Fkey(17) = True
+        Me.Fkey(C_F終了) = True
+        Me.Fkey(C_F中止) = True
+        Me.Fkey(C_F印刷) = True
+        Me.Fkey(C_F即印刷) = True
+        Me.Fkey(C_FＰＤＦ) = True
+        Me.Fkey(C_FＣＳＶ) = True
+        Me.Fkey(C_F担当) = True
+        Me.Fkey(C_F設定) = True
 
         ' Called after the flags are set so the keys reflect them.
         Call subFkey_Function()

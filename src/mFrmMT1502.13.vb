@@ -42,11 +42,11 @@ Partial Public Class mFrmMT1502
             Select Case p
                 ' This is the store row. Unlike every other row, its default can be a fixed store
                 ' taken from gintIni処理店舗 rather than the stored From and To defaults.
-                Case 1  ' 店舗
+                Case C_店舗  ' 店舗
                     ' Only a flag of 1 is acted on. For any other value this row is skipped
                     ' entirely and no control is hidden here, so the row keeps whatever visibility
                     ' it had before the call.
-                    If (gudt項目Data(iCnt).mintFlag = 1) Then
+                    If (gudt項目Data(iCnt).mintFlag = pFlag.cFlag_ON) Then
                         '  項目設定処理に対象の名称をセット
                         lbl店舗.Text = gudt項目Data(iCnt).mstrName
                         ' Each row's From and To boxes take adjacent tab positions from one
@@ -166,9 +166,9 @@ Partial Public Class mFrmMT1502
                     End If
                 ' This is the year-month row. Its defaults always come from mlngInitFrom and
                 ' mlngInitTo; there is no fixed-value override like the store row has.
-                Case 2  ' 年月
+                Case C_年月  ' 年月
                     '  項目設定処理に対象の名称をセット
-                    If (gudt項目Data(iCnt).mintFlag = 1) Then
+                    If (gudt項目Data(iCnt).mintFlag = pFlag.cFlag_ON) Then
 
                         lbl年月.Text = gudt項目Data(iCnt).mstrName
                         txt年月From.TabIndex = gudt項目Data(iCnt).mintIndex * 2 - 1
@@ -264,9 +264,9 @@ Partial Public Class mFrmMT1502
                     End If
                 ' This is the date row. It is laid out the same way as the year-month row, but its
                 ' defaults are eight-digit values.
-                Case 3  ' 日付
+                Case C_日付  ' 日付
                     '  項目設定処理に対象の名称をセット
-                    If (gudt項目Data(iCnt).mintFlag = 1) Then
+                    If (gudt項目Data(iCnt).mintFlag = pFlag.cFlag_ON) Then
 
                         lbl日付.Text = gudt項目Data(iCnt).mstrName
                         txt日付From.TabIndex = gudt項目Data(iCnt).mintIndex * 2 - 1
@@ -352,9 +352,9 @@ Partial Public Class mFrmMT1502
                     End If
                 ' This is the major classification row. Its note handling matches the store row: a
                 ' note flag of 1 hides both name labels.
-                Case 4  ' 大分類
+                Case C_大分  ' 大分類
                     ' 項目設定処理に対象の名称をセット
-                    If (gudt項目Data(iCnt).mintFlag = 1) Then
+                    If (gudt項目Data(iCnt).mintFlag = pFlag.cFlag_ON) Then
                         lbl大分類.Text = gudt項目Data(iCnt).mstrName
                         txt大分類From.TabIndex = gudt項目Data(iCnt).mintIndex * 2 - 1
                         txt大分類From.TabStop = CBool(gudt項目Data(iCnt).mintTabStop)
@@ -433,9 +433,9 @@ Partial Public Class mFrmMT1502
                     End If
                 ' This is the classification row. It is the same as the major classification row
                 ' except for the control names.
-                Case 5  ' 分類
+                Case C_分類  ' 分類
                     ' 項目設定処理に対象の名称をセット
-                    If (gudt項目Data(iCnt).mintFlag = 1) Then
+                    If (gudt項目Data(iCnt).mintFlag = pFlag.cFlag_ON) Then
                         lbl分類.Text = gudt項目Data(iCnt).mstrName
                         txt分類From.TabIndex = gudt項目Data(iCnt).mintIndex * 2 - 1
                         txt分類From.TabStop = CBool(gudt項目Data(iCnt).mintTabStop)
@@ -513,9 +513,9 @@ Partial Public Class mFrmMT1502
                 ' This is the department row. From here through the class row, a note flag of 1
                 ' shows the note but neither shows nor hides the name labels. The From name label
                 ' stays at the same position as the note.
-                Case 6  ' 部門
+                Case C_部門  ' 部門
                     '  項目設定処理に対象の名称をセット
-                    If (gudt項目Data(iCnt).mintFlag = 1) Then
+                    If (gudt項目Data(iCnt).mintFlag = pFlag.cFlag_ON) Then
                         lbl部門.Text = gudt項目Data(iCnt).mstrName
                         txt部門From.TabIndex = gudt項目Data(iCnt).mintIndex * 2 - 1
                         txt部門From.TabStop = CBool(gudt項目Data(iCnt).mintTabStop)
@@ -592,9 +592,9 @@ Partial Public Class mFrmMT1502
                     End If
                 ' This is the supplier row. Its layout and note rule are the same as the
                 ' department row, and only the default format differs.
-                Case 7  ' 仕入先
+                Case C_仕入先  ' 仕入先
                     '  項目設定処理に対象の名称をセット
-                    If (gudt項目Data(iCnt).mintFlag = 1) Then
+                    If (gudt項目Data(iCnt).mintFlag = pFlag.cFlag_ON) Then
                         lbl仕入先.Text = gudt項目Data(iCnt).mstrName
                         txt仕入先From.TabIndex = gudt項目Data(iCnt).mintIndex * 2 - 1
                         txt仕入先From.TabStop = CBool(gudt項目Data(iCnt).mintTabStop)
@@ -671,9 +671,9 @@ Partial Public Class mFrmMT1502
                     End If
                 ' This is the maker row. It follows the supplier row's pattern with a wider format
                 ' string.
-                Case 8  ' メーカー
+                Case C_メーカー  ' メーカー
                     '  項目設定処理に対象の名称をセット
-                    If (gudt項目Data(iCnt).mintFlag = 1) Then
+                    If (gudt項目Data(iCnt).mintFlag = pFlag.cFlag_ON) Then
                         lblメーカー.Text = gudt項目Data(iCnt).mstrName
                         txtメーカーFrom.TabIndex = gudt項目Data(iCnt).mintIndex * 2 - 1
                         txtメーカーFrom.TabStop = CBool(gudt項目Data(iCnt).mintTabStop)
@@ -747,9 +747,9 @@ Partial Public Class mFrmMT1502
                         End If
                     End If
                 ' This is the product row. It uses the same pattern as the maker row.
-                Case 9  ' 商品
+                Case C_商品  ' 商品
                     '  項目設定処理に対象の名称をセット
-                    If (gudt項目Data(iCnt).mintFlag = 1) Then
+                    If (gudt項目Data(iCnt).mintFlag = pFlag.cFlag_ON) Then
                         lbl商品.Text = gudt項目Data(iCnt).mstrName
                         txt商品From.TabIndex = gudt項目Data(iCnt).mintIndex * 2 - 1
                         txt商品From.TabStop = CBool(gudt項目Data(iCnt).mintTabStop)
@@ -826,9 +826,9 @@ Partial Public Class mFrmMT1502
                     End If
                 ' This is the customer row. It uses the same pattern and format as the product
                 ' row.
-                Case 10  ' 得意先
+                Case C_得意先  ' 得意先
                     '  項目設定処理に対象の名称をセット
-                    If (gudt項目Data(iCnt).mintFlag = 1) Then
+                    If (gudt項目Data(iCnt).mintFlag = pFlag.cFlag_ON) Then
                         lbl得意先.Text = gudt項目Data(iCnt).mstrName
                         txt得意先From.TabIndex = gudt項目Data(iCnt).mintIndex * 2 - 1
                         txt得意先From.TabStop = CBool(gudt項目Data(iCnt).mintTabStop)
@@ -902,9 +902,9 @@ Partial Public Class mFrmMT1502
                     End If
                 ' This is the staff row. It uses the same pattern as the rows above, with the
                 ' "####0" format.
-                Case 11  ' 担当者
+                Case C_担当者  ' 担当者
                     '  項目設定処理に対象の名称をセット
-                    If (gudt項目Data(iCnt).mintFlag = 1) Then
+                    If (gudt項目Data(iCnt).mintFlag = pFlag.cFlag_ON) Then
                         lbl担当者.Text = gudt項目Data(iCnt).mstrName
                         txt担当者From.TabIndex = gudt項目Data(iCnt).mintIndex * 2 - 1
                         txt担当者From.TabStop = CBool(gudt項目Data(iCnt).mintTabStop)
@@ -976,9 +976,9 @@ Partial Public Class mFrmMT1502
                         End If
                     End If
                 ' This is the class row. It uses the same pattern and format as the staff row.
-                Case 12  ' クラス
+                Case C_クラス  ' クラス
                     '  項目設定処理に対象の名称をセット
-                    If (gudt項目Data(iCnt).mintFlag = 1) Then
+                    If (gudt項目Data(iCnt).mintFlag = pFlag.cFlag_ON) Then
                         lblクラス.Text = gudt項目Data(iCnt).mstrName
                         txtクラスFrom.TabIndex = gudt項目Data(iCnt).mintIndex * 2 - 1
                         txtクラスFrom.TabStop = CBool(gudt項目Data(iCnt).mintTabStop)
@@ -1052,9 +1052,9 @@ Partial Public Class mFrmMT1502
                 ' The consignment, report and register rows have no combo boxes and no name
                 ' labels. Only the caption, the two text boxes, the range label and the note label
                 ' are placed.
-                Case 13  ' 委託
+                Case C_委託  ' 委託
                     '  項目設定処理に対象の名称をセット
-                    If (gudt項目Data(iCnt).mintFlag = 1) Then
+                    If (gudt項目Data(iCnt).mintFlag = pFlag.cFlag_ON) Then
                         lbl委託.Text = gudt項目Data(iCnt).mstrName
                         txt委託From.TabIndex = gudt項目Data(iCnt).mintIndex * 2 - 1
                         txt委託From.TabStop = CBool(gudt項目Data(iCnt).mintTabStop)
@@ -1111,9 +1111,9 @@ Partial Public Class mFrmMT1502
                     End If
                 ' This is the report row. It has the same reduced control set as the consignment
                 ' row.
-                Case 14  ' レポート
+                Case C_レポート  ' レポート
                     '  項目設定処理に対象の名称をセット
-                    If (gudt項目Data(iCnt).mintFlag = 1) Then
+                    If (gudt項目Data(iCnt).mintFlag = pFlag.cFlag_ON) Then
                         lblレポート.Text = gudt項目Data(iCnt).mstrName
                         txtレポートFrom.TabIndex = gudt項目Data(iCnt).mintIndex * 2 - 1
                         txtレポートFrom.TabStop = CBool(gudt項目Data(iCnt).mintTabStop)
@@ -1167,9 +1167,9 @@ Partial Public Class mFrmMT1502
                     End If
                 ' This is the register row. It has the same reduced control set as the consignment
                 ' row.
-                Case 15  ' レジ
+                Case C_レジ  ' レジ
                     '  項目設定処理に対象の名称をセット
-                    If (gudt項目Data(iCnt).mintFlag = 1) Then
+                    If (gudt項目Data(iCnt).mintFlag = pFlag.cFlag_ON) Then
                         lblレジ.Text = gudt項目Data(iCnt).mstrName
                         txtレジFrom.TabIndex = gudt項目Data(iCnt).mintIndex * 2 - 1
                         txtレジFrom.TabStop = CBool(gudt項目Data(iCnt).mintTabStop)
@@ -1230,7 +1230,7 @@ Partial Public Class mFrmMT1502
         iCnt = 1
         ' Check box group settings are indexed from 1. Only a flag of 1 shows and enables the
         ' group. No other value hides it, because nothing here sets Visible or Enabled to False.
-        If gudtチェックボックス項目Data(iCnt).mintFlag = 1 Then
+        If gudtチェックボックス項目Data(iCnt).mintFlag = pFlag.cFlag_ON Then
             ' The group is made visible and enabled before its boxes, so the boxes set below can
             ' appear inside it.
             gbox_chk_1.Visible = True
@@ -1285,7 +1285,7 @@ Partial Public Class mFrmMT1502
         iCnt = 2
         ' The second check box group follows the same rules as the first one: flag 1 to show,
         ' per-box flags, and bounds always applied.
-        If gudtチェックボックス項目Data(iCnt).mintFlag = 1 Then
+        If gudtチェックボックス項目Data(iCnt).mintFlag = pFlag.cFlag_ON Then
             gbox_chk_2.Visible = True
             gbox_chk_2.Enabled = True
             gbox_chk_2.Text = gudtチェックボックス項目Data(iCnt).mstrGbxNm
@@ -1335,7 +1335,7 @@ Partial Public Class mFrmMT1502
         iCnt = 1
         ' Radio groups use the same setting shape as the check box groups. They are indexed from 1
         ' and shown only for flag 1, and the mblnchkNm flags select which buttons appear.
-        If gudtラジオボックス項目Data(iCnt).mintFlag = 1 Then
+        If gudtラジオボックス項目Data(iCnt).mintFlag = pFlag.cFlag_ON Then
             gbox_rbn_1.Visible = True
             gbox_rbn_1.Enabled = True
             gbox_rbn_1.Text = gudtラジオボックス項目Data(iCnt).mstrGbxNm
@@ -1385,7 +1385,7 @@ Partial Public Class mFrmMT1502
         'ラジオボックス(ｿｰﾄ順)
         iCnt = 2
         ' The sort-order group follows the same rules as the first radio group.
-        If gudtラジオボックス項目Data(iCnt).mintFlag = 1 Then
+        If gudtラジオボックス項目Data(iCnt).mintFlag = pFlag.cFlag_ON Then
             gbox_rbn_2.Visible = True
             gbox_rbn_2.Enabled = True
             gbox_rbn_2.Text = gudtラジオボックス項目Data(iCnt).mstrGbxNm

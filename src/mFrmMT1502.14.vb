@@ -20,7 +20,7 @@ Partial Public Class mFrmMT1502
         Dim strBumonNm As String = ""
 
         ' When item 6 is switched off, no lookup is done and the name is always empty.
-        If gudt項目Data(6).mintFlag = 1 Then
+        If gudt項目Data(C_部門).mintFlag = pFlag.cFlag_ON Then
             drFind(0) = intCd
             ' Rows.Find needs a primary key on gdtbBumon and throws without one. An unknown code
             ' returns Nothing, which gives an empty name.
@@ -62,7 +62,7 @@ Partial Public Class mFrmMT1502
         If Not mblnChk_Cancel And txt部門From.NnsErrValue = False Then
             '入力なしの場合、初期値セット
             If CStr(txt部門From.Text) = Nothing Then
-                txt部門From.Text = CStr(gudt項目Data(6).mlngInitFrom)
+                txt部門From.Text = CStr(gudt項目Data(C_部門).mlngInitFrom)
                 lbl部門NmFrom.Text = fncBumon_Nm_Get(CInt(txt部門From.Text))
                 ' Filling in the default counts as an error only for the function-key flag below.
                 ' It raises mblnChk_Cancel so the next field's LostFocus skips its own check.
@@ -115,7 +115,7 @@ Partial Public Class mFrmMT1502
         If Not mblnChk_Cancel And txt部門To.NnsErrValue = False Then
             '入力なしの場合、初期値セット
             If CStr(txt部門To.Text) = Nothing Then
-                txt部門To.Text = CStr(gudt項目Data(6).mlngInitTo)
+                txt部門To.Text = CStr(gudt項目Data(C_部門).mlngInitTo)
                 lbl部門NmTo.Text = fncBumon_Nm_Get(CInt(txt部門To.Text))
                 mblnERR_On = True
             Else
@@ -157,7 +157,7 @@ Partial Public Class mFrmMT1502
     ''' <remarks></remarks>
     Private Sub txt部門From_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt部門From.KeyDown
 
-        If gudt項目Data(6).mintCopyFlag = 1 Then          'コピー先なら
+        If gudt項目Data(C_部門).mintCopyFlag = 1 Then          'コピー先なら
             ' The department field arms the copy on Return or Home; the major category field arms
             ' it on Return only.
             If e.KeyCode = Keys.Return Or e.KeyCode = Keys.Home Then
@@ -180,7 +180,7 @@ Partial Public Class mFrmMT1502
     Private Sub lbl部門_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lbl部門.MouseClick
 
         'TOに値を引き継ぐモードなら、詳細検索を行わない
-        If gudt項目Data(6).mintToTxtFlag <> 1 Then
+        If gudt項目Data(C_部門).mintToTxtFlag <> 1 Then
             subタグ処理()
         End If
     End Sub
@@ -194,7 +194,7 @@ Partial Public Class mFrmMT1502
     Private Sub cbo部門From_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo部門From.DropDown
         ' While open, the combo is widened to C_ComboBoxWidth so the names can be read. Closing it
         ' shrinks it back to a 19-pixel strip at C_Left_B.
-        cbo部門From.SetBounds(gudt項目Data(6).mintPosX + C_Left_A, gudt項目Data(6).mintPosY, C_ComboBoxWidth, 20)
+        cbo部門From.SetBounds(gudt項目Data(C_部門).mintPosX + C_Left_A, gudt項目Data(C_部門).mintPosY, C_ComboBoxWidth, C_ComboBoxHeight)
         cbo部門From.MaxDropDownItems = 10
     End Sub
 
@@ -205,7 +205,7 @@ Partial Public Class mFrmMT1502
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub cbo部門From_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo部門From.DropDownClosed
-        cbo部門From.SetBounds(gudt項目Data(6).mintPosX + C_Left_B, gudt項目Data(6).mintPosY, 19, 20)
+        cbo部門From.SetBounds(gudt項目Data(C_部門).mintPosX + C_Left_B, gudt項目Data(C_部門).mintPosY, C_ComboBoxWidth_Org, C_ComboBoxHeight)
         cbo部門From.Refresh()
         ' After choosing From, input continues in the To field.
         txt部門To.Focus()
@@ -218,7 +218,7 @@ Partial Public Class mFrmMT1502
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub cbo部門To_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo部門To.DropDown
-        cbo部門To.SetBounds(gudt項目Data(6).mintPosX + C_Left_D, gudt項目Data(6).mintPosY, C_ComboBoxWidth, 20)
+        cbo部門To.SetBounds(gudt項目Data(C_部門).mintPosX + C_Left_D, gudt項目Data(C_部門).mintPosY, C_ComboBoxWidth, C_ComboBoxHeight)
         cbo部門To.MaxDropDownItems = 10
     End Sub
 
@@ -231,7 +231,7 @@ Partial Public Class mFrmMT1502
     Private Sub cbo部門To_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo部門To.DropDownClosed
         ' The To combo returns to its 19-pixel strip at C_Left_E, matching the position used by
         ' the From combo.
-        cbo部門To.SetBounds(gudt項目Data(6).mintPosX + C_Left_E, gudt項目Data(6).mintPosY, 19, 20)
+        cbo部門To.SetBounds(gudt項目Data(C_部門).mintPosX + C_Left_E, gudt項目Data(C_部門).mintPosY, C_ComboBoxWidth_Org, C_ComboBoxHeight)
         cbo部門To.Refresh()
         txt部門To.Focus()
         ' Focus returns to the To text box first so that SelectNextControl moves on from that
@@ -257,7 +257,7 @@ Partial Public Class mFrmMT1502
         lbl部門NmFrom.Text = CStr(drList("NM"))             '  名称
 
         'ｺﾋﾟｰ処理
-        If gudt項目Data(6).mintCopyFlag = 1 Then
+        If gudt項目Data(C_部門).mintCopyFlag = 1 Then
             txt部門To.Text = txt部門From.Text
             lbl部門NmTo.Text = lbl部門NmFrom.Text      '名称セット
         End If
@@ -288,7 +288,7 @@ Partial Public Class mFrmMT1502
         Dim strDbnriNm As String = ""
 
         ' When item 4 is switched off, or the code is not found, the name is empty.
-        If gudt項目Data(4).mintFlag = 1 Then
+        If gudt項目Data(C_大分).mintFlag = pFlag.cFlag_ON Then
             drFind(0) = intCd
             dr = gdtbDbnri.Rows.Find(drFind)
             If Not dr Is Nothing Then
@@ -323,7 +323,7 @@ Partial Public Class mFrmMT1502
         If Not mblnChk_Cancel And txt大分類From.NnsErrValue = False Then
             '入力なしの場合、初期値セット
             If CStr(txt大分類From.Text) = Nothing Then
-                txt大分類From.Text = CStr(gudt項目Data(4).mlngInitFrom)
+                txt大分類From.Text = CStr(gudt項目Data(C_大分).mlngInitFrom)
                 lbl大分類NmFrom.Text = fncDbnri_Nm_Get(CInt(txt大分類From.Text))
                 mblnERR_On = True
             Else
@@ -375,7 +375,7 @@ Partial Public Class mFrmMT1502
         If Not mblnChk_Cancel And txt大分類To.NnsErrValue = False Then
             '入力なしの場合、初期値セット
             If CStr(txt大分類To.Text) = Nothing Then
-                txt大分類To.Text = CStr(gudt項目Data(4).mlngInitTo)
+                txt大分類To.Text = CStr(gudt項目Data(C_大分).mlngInitTo)
                 lbl大分類NmTo.Text = fncDbnri_Nm_Get(CInt(txt大分類To.Text))
                 mblnERR_On = True
             Else
@@ -417,7 +417,7 @@ Partial Public Class mFrmMT1502
     ''' <remarks></remarks>
     Private Sub txt大分類From_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt大分類From.KeyDown
 
-        If gudt項目Data(4).mintCopyFlag = 1 Then          'コピー先なら
+        If gudt項目Data(C_大分).mintCopyFlag = 1 Then          'コピー先なら
             If e.KeyCode = Keys.Return Then
                 If Not CStr(txt大分類From.Text) = Nothing Then
                     If Not CStr(txt大分類From.Text) = "0" Then
@@ -437,7 +437,7 @@ Partial Public Class mFrmMT1502
     Private Sub lbl大分類_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lbl大分類.MouseClick
 
         'TOに値を引き継ぐモードなら、詳細検索を行わない
-        If gudt項目Data(4).mintToTxtFlag <> 1 Then
+        If gudt項目Data(C_大分).mintToTxtFlag <> 1 Then
             subタグ処理()
         End If
     End Sub
@@ -449,7 +449,7 @@ Partial Public Class mFrmMT1502
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub cbo大分類From_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo大分類From.DropDown
-        cbo大分類From.SetBounds(gudt項目Data(4).mintPosX + C_Left_A, gudt項目Data(4).mintPosY, C_ComboBoxWidth, 20)
+        cbo大分類From.SetBounds(gudt項目Data(C_大分).mintPosX + C_Left_A, gudt項目Data(C_大分).mintPosY, C_ComboBoxWidth, C_ComboBoxHeight)
         cbo大分類From.MaxDropDownItems = 10
     End Sub
 
@@ -460,7 +460,7 @@ Partial Public Class mFrmMT1502
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub cbo大分類From_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo大分類From.DropDownClosed
-        cbo大分類From.SetBounds(gudt項目Data(4).mintPosX + C_Left_B, gudt項目Data(4).mintPosY, 19, 20)
+        cbo大分類From.SetBounds(gudt項目Data(C_大分).mintPosX + C_Left_B, gudt項目Data(C_大分).mintPosY, C_ComboBoxWidth_Org, C_ComboBoxHeight)
         cbo大分類From.Refresh()
         txt大分類To.Focus()
     End Sub
@@ -472,7 +472,7 @@ Partial Public Class mFrmMT1502
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub cbo大分類To_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo大分類To.DropDown
-        cbo大分類To.SetBounds(gudt項目Data(4).mintPosX + C_Left_D, gudt項目Data(4).mintPosY, C_ComboBoxWidth, 20)
+        cbo大分類To.SetBounds(gudt項目Data(C_大分).mintPosX + C_Left_D, gudt項目Data(C_大分).mintPosY, C_ComboBoxWidth, C_ComboBoxHeight)
         cbo大分類To.MaxDropDownItems = 10
     End Sub
 
@@ -483,7 +483,7 @@ Partial Public Class mFrmMT1502
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub cbo大分類To_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo大分類To.DropDownClosed
-        cbo大分類To.SetBounds(gudt項目Data(4).mintPosX + C_Left_E, gudt項目Data(4).mintPosY, 19, 20)
+        cbo大分類To.SetBounds(gudt項目Data(C_大分).mintPosX + C_Left_E, gudt項目Data(C_大分).mintPosY, C_ComboBoxWidth_Org, C_ComboBoxHeight)
         cbo大分類To.Refresh()
         txt大分類To.Focus()
         Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
@@ -505,7 +505,7 @@ Partial Public Class mFrmMT1502
         lbl大分類NmFrom.Text = CStr(drList("NM"))             '  名称
 
         'ｺﾋﾟｰ処理
-        If gudt項目Data(4).mintCopyFlag = 1 Then
+        If gudt項目Data(C_大分).mintCopyFlag = 1 Then
             txt大分類To.Text = txt大分類From.Text
             lbl大分類NmTo.Text = lbl大分類NmFrom.Text
         End If
@@ -579,7 +579,7 @@ Partial Public Class mFrmMT1502
         mdecRec_Cnt = 0
 
         ' 部門の内容を集計
-        If gudt項目Data(0).mintFlag = 1 Then
+        If gudt項目Data(0).mintFlag = pFlag.cFlag_ON Then
 
             gobjBumon.mintKaisya = gintIni会社
 

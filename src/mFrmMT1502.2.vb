@@ -149,16 +149,16 @@ Partial Public Class mFrmMT1502
 
         ' The flags are filled by subXml_画面定義_Read, so these checks must come after it. Only
         ' filters turned on for this screen load their names.
-        If gudt項目Data(1).mintFlag = 1 Then subGetTenpoNM()    '店舗名を取得
-        If gudt項目Data(4).mintFlag = 1 Then subGetDbnriNM()    'DBNRI名を取得
-        If gudt項目Data(5).mintFlag = 1 Then subGetBunriNM()    '分類名を取得
-        If gudt項目Data(6).mintFlag = 1 Then subGetBumonNM()    '部門名を取得
-        If gudt項目Data(7).mintFlag = 1 Then subGetSiireNM()    '仕入先名を取得
-        If gudt項目Data(8).mintFlag = 1 Then subGetMakerNM()    'メーカー名を取得
-        If gudt項目Data(11).mintFlag = 1 Then subGetTantoNM()    '担当者名を取得
-        If gudt項目Data(9).mintFlag = 1 Then subGetSyohnNM()    '商品名を取得
-        If gudt項目Data(10).mintFlag = 1 Then subGetKmfNM()
-        If gudt項目Data(12).mintFlag = 1 Then subGetclassNM()    'class名を取得
+        If gudt項目Data(C_店舗).mintFlag = pFlag.cFlag_ON Then subGetTenpoNM()    '店舗名を取得
+        If gudt項目Data(C_大分).mintFlag = pFlag.cFlag_ON Then subGetDbnriNM()    'DBNRI名を取得
+        If gudt項目Data(C_分類).mintFlag = pFlag.cFlag_ON Then subGetBunriNM()    '分類名を取得
+        If gudt項目Data(C_部門).mintFlag = pFlag.cFlag_ON Then subGetBumonNM()    '部門名を取得
+        If gudt項目Data(C_仕入先).mintFlag = pFlag.cFlag_ON Then subGetSiireNM()    '仕入先名を取得
+        If gudt項目Data(C_メーカー).mintFlag = pFlag.cFlag_ON Then subGetMakerNM()    'メーカー名を取得
+        If gudt項目Data(C_担当者).mintFlag = pFlag.cFlag_ON Then subGetTantoNM()    '担当者名を取得
+        If gudt項目Data(C_商品).mintFlag = pFlag.cFlag_ON Then subGetSyohnNM()    '商品名を取得
+        If gudt項目Data(C_得意先).mintFlag = pFlag.cFlag_ON Then subGetKmfNM()
+        If gudt項目Data(C_クラス).mintFlag = pFlag.cFlag_ON Then subGetclassNM()    'class名を取得
 
         ' The system record is cleared and keyed by the company read from the settings before
         ' fetching. The fiscal start and closing day come from row 0.

@@ -28,38 +28,38 @@ Partial Public Class mFrmMT1502
 
 	Private Sub FrmMT1502_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
         '項目をコントロールに設定
-        cntTextBox(1) = txt店舗From
+        cntTextBox(C_店舗F) = txt店舗From
         ' Odd slots hold the From box and the next even slot holds its To box, so item n uses
         ' slots 2n-1 and 2n. For example, store is 1 and 2, and register is 29 and 30. Slot 0 is
         ' left empty.
-        cntTextBox(3) = txt年月From
-        cntTextBox(5) = txt日付From
-        cntTextBox(7) = txt大分類From
-        cntTextBox(9) = txt分類From
-        cntTextBox(11) = txt部門From
-        cntTextBox(13) = txt仕入先From
-        cntTextBox(15) = txtメーカーFrom
-        cntTextBox(17) = txt商品From
-        cntTextBox(19) = txt得意先From
+        cntTextBox(C_年月F) = txt年月From
+        cntTextBox(C_日付F) = txt日付From
+        cntTextBox(C_大分F) = txt大分類From
+        cntTextBox(C_分類F) = txt分類From
+        cntTextBox(C_部門F) = txt部門From
+        cntTextBox(C_仕入先F) = txt仕入先From
+        cntTextBox(C_メーカーF) = txtメーカーFrom
+        cntTextBox(C_商品F) = txt商品From
+        cntTextBox(C_得意先F) = txt得意先From
         cntTextBox(C_担当者F) = txt担当者From
         cntTextBox(C_クラスF) = txtクラスFrom
         cntTextBox(C_委託F) = txt委託From
         cntTextBox(C_レポートF) = txtレポートFrom
         cntTextBox(C_レジF) = txtレジFrom
-        cntTextBox(2) = txt店舗To
-        cntTextBox(4) = txt年月To
-        cntTextBox(6) = txt日付To
-        cntTextBox(8) = txt大分類To
-        cntTextBox(10) = txt分類To
-        cntTextBox(12) = txt部門To
-        cntTextBox(14) = txt仕入先To
-        cntTextBox(16) = txtメーカーTo
+        cntTextBox(C_店舗T) = txt店舗To
+        cntTextBox(C_年月T) = txt年月To
+        cntTextBox(C_日付T) = txt日付To
+        cntTextBox(C_大分T) = txt大分類To
+        cntTextBox(C_分類T) = txt分類To
+        cntTextBox(C_部門T) = txt部門To
+        cntTextBox(C_仕入先T) = txt仕入先To
+        cntTextBox(C_メーカーT) = txtメーカーTo
         cntTextBox(C_商品T) = txt商品To
-        cntTextBox(20) = txt得意先To
+        cntTextBox(C_得意先T) = txt得意先To
         cntTextBox(C_担当者T) = txt担当者To
         cntTextBox(C_クラスT) = txtクラスTo
         cntTextBox(C_委託T) = txt委託To
-        cntTextBox(28) = txtレポートTo
+        cntTextBox(C_レポートT) = txtレポートTo
         cntTextBox(C_レジT) = txtレジTo
         'GOT、LEAVE定義
         For i As Integer = 1 To mintMax_項目
@@ -106,55 +106,55 @@ Partial Public Class mFrmMT1502
         '初期(１行目のファンクション表示)
         CntFP.mcntFPintF_FUNC(0) = True
         '終了(F1)
-        CntFP.mcntFPintF_FUNC(1) = True
-        CntFP.mcntFPstrL_NAME(1) = "F1"
-        CntFP.mcntFPstrB_NAME(1) = "終了"
-        CntFP.mcntFPcolBColor(1) = Color.LightCoral
-        CntFP.mcntFPcolFColor(1) = Color.Black
+        CntFP.mcntFPintF_FUNC(C_F終了) = True
+        CntFP.mcntFPstrL_NAME(C_F終了) = "F1"
+        CntFP.mcntFPstrB_NAME(C_F終了) = "終了"
+        CntFP.mcntFPcolBColor(C_F終了) = Color.LightCoral
+        CntFP.mcntFPcolFColor(C_F終了) = Color.Black
         'ESC(F3)
-        CntFP.mcntFPintF_FUNC(3) = False
-        CntFP.mcntFPstrL_NAME(3) = "F3"
-        CntFP.mcntFPstrB_NAME(3) = "中止"
-        CntFP.mcntFPcolBColor(3) = Color.LightPink
-        CntFP.mcntFPcolFColor(3) = Color.Red
+        CntFP.mcntFPintF_FUNC(C_F中止) = False
+        CntFP.mcntFPstrL_NAME(C_F中止) = "F3"
+        CntFP.mcntFPstrB_NAME(C_F中止) = "中止"
+        CntFP.mcntFPcolBColor(C_F中止) = Color.LightPink
+        CntFP.mcntFPcolFColor(C_F中止) = Color.Red
         '表示(F5)
-        CntFP.mcntFPintF_FUNC(5) = True
-        CntFP.mcntFPstrL_NAME(5) = "F5"
-        CntFP.mcntFPstrB_NAME(5) = "表示"
-        CntFP.mcntFPcolBColor(5) = gcolB表示
-        CntFP.mcntFPcolFColor(5) = gcolF表示
+        CntFP.mcntFPintF_FUNC(C_F印刷) = True
+        CntFP.mcntFPstrL_NAME(C_F印刷) = "F5"
+        CntFP.mcntFPstrB_NAME(C_F印刷) = "表示"
+        CntFP.mcntFPcolBColor(C_F印刷) = gcolB表示
+        CntFP.mcntFPcolFColor(C_F印刷) = gcolF表示
         '即印字(F6)
-        CntFP.mcntFPintF_FUNC(6) = True
-        CntFP.mcntFPstrL_NAME(6) = "F6"
-        CntFP.mcntFPstrB_NAME(6) = "即印字"
-        CntFP.mcntFPcolBColor(6) = gcolB即印字
-        CntFP.mcntFPcolFColor(6) = gcolF即印字
+        CntFP.mcntFPintF_FUNC(C_F即印刷) = True
+        CntFP.mcntFPstrL_NAME(C_F即印刷) = "F6"
+        CntFP.mcntFPstrB_NAME(C_F即印刷) = "即印字"
+        CntFP.mcntFPcolBColor(C_F即印刷) = gcolB即印字
+        CntFP.mcntFPcolFColor(C_F即印刷) = gcolF即印字
         'ＰＤＦ(F7)
-        CntFP.mcntFPintF_FUNC(7) = True
-        CntFP.mcntFPstrL_NAME(7) = "F7"
-        CntFP.mcntFPstrB_NAME(7) = "ＰＤＦ"
-        CntFP.mcntFPcolBColor(7) = gcolBＰＤＦ
-        CntFP.mcntFPcolFColor(7) = gcolFＰＤＦ
+        CntFP.mcntFPintF_FUNC(C_FＰＤＦ) = True
+        CntFP.mcntFPstrL_NAME(C_FＰＤＦ) = "F7"
+        CntFP.mcntFPstrB_NAME(C_FＰＤＦ) = "ＰＤＦ"
+        CntFP.mcntFPcolBColor(C_FＰＤＦ) = gcolBＰＤＦ
+        CntFP.mcntFPcolFColor(C_FＰＤＦ) = gcolFＰＤＦ
         'ＣＳＶ(F8)
-        CntFP.mcntFPintF_FUNC(8) = True
-        CntFP.mcntFPstrL_NAME(8) = "F8"
-        CntFP.mcntFPstrB_NAME(8) = "ＣＳＶ"
-        CntFP.mcntFPcolBColor(8) = gcolBＣＳＶ
-        CntFP.mcntFPcolFColor(8) = gcolFＣＳＶ
+        CntFP.mcntFPintF_FUNC(C_FＣＳＶ) = True
+        CntFP.mcntFPstrL_NAME(C_FＣＳＶ) = "F8"
+        CntFP.mcntFPstrB_NAME(C_FＣＳＶ) = "ＣＳＶ"
+        CntFP.mcntFPcolBColor(C_FＣＳＶ) = gcolBＣＳＶ
+        CntFP.mcntFPcolFColor(C_FＣＳＶ) = gcolFＣＳＶ
 
         ' Slots 13 and 17 carry the labels F1 and F5, so slots above 12 are the second row of
         ' keys. Both start disabled.
-        CntFP.mcntFPintF_FUNC(13) = False
-        CntFP.mcntFPstrL_NAME(13) = "F1 "
-        CntFP.mcntFPstrB_NAME(13) = "担当者"
-        CntFP.mcntFPcolBColor(13) = Color.LightGray
-        CntFP.mcntFPcolFColor(13) = Color.Black
+        CntFP.mcntFPintF_FUNC(C_F担当) = False
+        CntFP.mcntFPstrL_NAME(C_F担当) = "F1 "
+        CntFP.mcntFPstrB_NAME(C_F担当) = "担当者"
+        CntFP.mcntFPcolBColor(C_F担当) = Color.LightGray
+        CntFP.mcntFPcolFColor(C_F担当) = Color.Black
 
-        CntFP.mcntFPintF_FUNC(17) = False
-        CntFP.mcntFPstrL_NAME(17) = "F5 "
-        CntFP.mcntFPstrB_NAME(17) = "設定"
-        CntFP.mcntFPcolBColor(17) = Color.LightGray
-        CntFP.mcntFPcolFColor(17) = Color.Black
+        CntFP.mcntFPintF_FUNC(C_F設定) = False
+        CntFP.mcntFPstrL_NAME(C_F設定) = "F5 "
+        CntFP.mcntFPstrB_NAME(C_F設定) = "設定"
+        CntFP.mcntFPcolBColor(C_F設定) = Color.LightGray
+        CntFP.mcntFPcolFColor(C_F設定) = Color.Black
 
         'ファンクションバックアップ
         For i As Integer = 1 To 24

@@ -149,9 +149,9 @@ Partial Public Class mFrmMT1502
         If e.KeyCode = Keys.ShiftKey Then
             'SHIFT
             CntFP.cntsubFP_Disp(2)
-        ElseIf e.KeyCode >= 112 And e.KeyCode <= 135 Then
+        ElseIf e.KeyCode >= Keys.F1 And e.KeyCode <= Keys.F24 Then
             'F1キー～F24キー
-            Call CntFP.cntFkey_Down_Chk(e.KeyCode - 111)
+            Call CntFP.cntFkey_Down_Chk(e.KeyCode - (Keys.F1 - 1))
         ElseIf e.KeyCode = Keys.Home Then
             'HOMEキー
             Call subタグ処理()

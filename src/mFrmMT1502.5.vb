@@ -246,7 +246,7 @@ Partial Public Class mFrmMT1502
 			mblnChk_Cancel = False
 			mblnFButton_On = False
 			NnsTextBox.NnsTextBox.NnsExitCheckSh = True
-		ElseIf 1 = intI Or 3 = intI Or 13 = intI Then
+		ElseIf C_F終了 = intI Or C_F中止 = intI Or C_F担当 = intI Then
 			NnsTextBox.NnsTextBox.NnsExitCheckSh = False
 			If mblnERR_On = True Then
 				If mblnFButton_On = False Then
@@ -287,15 +287,15 @@ Partial Public Class mFrmMT1502
 		'***  ファンクション処理
 		'***************************************************
 		Select Case e
-			Case 1
+			Case C_F終了
 				'終了
 				Me.Close()
 
-			Case 3
+			Case C_F中止
 				'クリア
 				sub画面初期化()
 
-			Case 5
+			Case C_F印刷
 				'実行
 				If fnc実行条件チェック() = True Then
 					'ラジオボタンのフラグ
@@ -321,7 +321,7 @@ Partial Public Class mFrmMT1502
 				End If
 
 
-			Case 6
+			Case C_F即印刷
 				'見本
 				If fnc実行条件チェック() = True Then
 					'ラジオボタンのフラグ
@@ -344,7 +344,7 @@ Partial Public Class mFrmMT1502
 					End If
 				End If
 
-			Case 7
+			Case C_FＰＤＦ
 				'ＰＤＦ
 				If fnc実行条件チェック() = True Then
 					'ラジオボタンのフラグ
@@ -386,7 +386,7 @@ Partial Public Class mFrmMT1502
 				End If
 
 
-			Case 8
+			Case C_FＣＳＶ
 				'ＣＳＶ出力
 				If fnc実行条件チェック() = True Then
 					subプリント実行処理()
@@ -410,15 +410,15 @@ Partial Public Class mFrmMT1502
 					End If
 				End If
 
-			Case 12
+			Case C_F実行
 
-			Case 13
+			Case C_F担当
 				'メニュー
 				mblnChk_Cancel = True
 				mintTag = C_担当者変更
 				subHome_Key_Down(C_担当者変更)
 
-			Case 17
+			Case C_F設定
 				'設定
 				Dim frmSetting As FrmMT1502_設定
 				frmSetting = New FrmMT1502_設定
@@ -483,41 +483,41 @@ Partial Public Class mFrmMT1502
 		' 4. Any tag outside 1 to 24 leaves the index at 0.
 		Select Case mintTag
 
-			Case 1, 2
-				int項目 = 1
+			Case C_店舗F, C_店舗T
+				int項目 = C_店舗
 
-			Case 3, 4
-				int項目 = 2
+			Case C_年月F, C_年月T
+				int項目 = C_年月
 
-			Case 5, 6
-				int項目 = 3
+			Case C_日付F, C_日付T
+				int項目 = C_日付
 
-			Case 7, 8
-				int項目 = 4
+			Case C_大分F, C_大分T
+				int項目 = C_大分
 
-			Case 9, 10
-				int項目 = 5
+			Case C_分類F, C_分類T
+				int項目 = C_分類
 
-			Case 11, 12
-				int項目 = 6
+			Case C_部門F, C_部門T
+				int項目 = C_部門
 
-			Case 13, 14
-				int項目 = 7
+			Case C_仕入先F, C_仕入先T
+				int項目 = C_仕入先
 
-			Case 15, 16
-				int項目 = 8
+			Case C_メーカーF, C_メーカーT
+				int項目 = C_メーカー
 
-			Case 17, 18
-				int項目 = 9
+			Case C_商品F, C_商品T
+				int項目 = C_商品
 
-			Case 19, 20
-				int項目 = 10
+			Case C_得意先F, C_得意先T
+				int項目 = C_得意先
 
-			Case 21, 22
-				int項目 = 11
+			Case C_担当者F, C_担当者T
+				int項目 = C_担当者
 
-			Case 23, 24
-				int項目 = 12
+			Case C_クラスF, C_クラスT
+				int項目 = C_クラス
 
 		End Select
 

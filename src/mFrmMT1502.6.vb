@@ -58,27 +58,27 @@ Partial Public Class mFrmMT1502
             ''TAG[6]　日付ＴＯ　入力時
             Select Case mintTag
 
-                Case 3
-                    mclMCalender.Top = gudt項目Data(2).mintPosY
-                    mclMCalender.Left = gudt項目Data(2).mintPosX + C_Left_B
+                Case C_年月F
+                    mclMCalender.Top = gudt項目Data(C_年月).mintPosY
+                    mclMCalender.Left = gudt項目Data(C_年月).mintPosX + C_Left_B
                     If IsDate(Format(Val(Replace(txt年月From.Text, "/", "")) * 100 + 1, "0000/00/00")) = True Then
                         mclMCalender.SelectionEnd = Format(CInt(Replace(txt年月From.Text, "/", "")) * 100 + 1, "0000/00/00")
                     Else
                         mclMCalender.SelectionEnd = Format(Int(gintSTART_Date), "0000/00/00")
                     End If
 
-                Case 4
-                    mclMCalender.Top = gudt項目Data(2).mintPosY
-                    mclMCalender.Left = gudt項目Data(2).mintPosX + C_Left_E
+                Case C_年月T
+                    mclMCalender.Top = gudt項目Data(C_年月).mintPosY
+                    mclMCalender.Left = gudt項目Data(C_年月).mintPosX + C_Left_E
                     If IsDate(Format(Val(Replace(txt年月To.Text, "/", "")) * 100 + 1, "0000/00/00")) = True Then
                         mclMCalender.SelectionEnd = Format(CInt(Replace(txt年月To.Text, "/", "")) * 100 + 1, "0000/00/00")
                     Else
                         mclMCalender.SelectionEnd = Format(Int(gintSTART_Date), "0000/00/00")
                     End If
 
-                Case 5
-                    mclMCalender.Top = gudt項目Data(3).mintPosY
-                    mclMCalender.Left = gudt項目Data(3).mintPosX + C_Left_B
+                Case C_日付F
+                    mclMCalender.Top = gudt項目Data(C_日付).mintPosY
+                    mclMCalender.Left = gudt項目Data(C_日付).mintPosX + C_Left_B
 
                     If IsDate(Format(Val(Replace(txt日付From.Text, "/", "")), "0000/00/00")) = True Then
                         txt日付From.Text = Format(Format(CInt(Replace(txt日付From.Text, "/", "")), "0000/00/00"), "")
@@ -86,9 +86,9 @@ Partial Public Class mFrmMT1502
                         txt日付From.Text = Format(gintSTART_Date, "0000/00/00")
                     End If
                     mclMCalender.SelectionEnd = CDate(txt日付From.Text)
-                Case 6
-                    mclMCalender.Top = gudt項目Data(3).mintPosY
-                    mclMCalender.Left = gudt項目Data(3).mintPosX + C_Left_E
+                Case C_日付T
+                    mclMCalender.Top = gudt項目Data(C_日付).mintPosY
+                    mclMCalender.Left = gudt項目Data(C_日付).mintPosX + C_Left_E
                     If IsDate(Format(Val(Replace(txt日付To.Text, "/", "")), "0000/00/00")) = True Then
                         txt日付To.Text = Format(Format(CInt(Replace(txt日付To.Text, "/", "")), "0000/00/00"), "")
                     Else
@@ -122,7 +122,7 @@ Partial Public Class mFrmMT1502
                 '処理分岐....False:処理戻り
                 intHome = 999
             Else
-                If gudt項目Data(C_分類).mintFlag = 0 Then
+                If gudt項目Data(C_分類).mintFlag = pFlag.cFlag_OFF Then
                     gFrmMs_Get.mlngInCond1_From = 0
                     gFrmMs_Get.mlngInCond1_To = 9999
                 Else
@@ -134,7 +134,7 @@ Partial Public Class mFrmMT1502
                         gFrmMs_Get.mlngInCond1_To = CInt(txt分類To.Text)
                     End If
                 End If
-                If gudt項目Data(C_部門).mintFlag = 0 Then
+                If gudt項目Data(C_部門).mintFlag = pFlag.cFlag_OFF Then
                     gFrmMs_Get.mlngInCond2_From = 0
                     gFrmMs_Get.mlngInCond2_To = 9999
                 Else
@@ -160,7 +160,7 @@ Partial Public Class mFrmMT1502
             If gFrmMs_Get.mblnOutFlag = True Then
                 mintHomeFlag = 1
                 Select Case mintTag
-                    Case 1
+                    Case C_店舗F
                         txt店舗From.Text = Format(gFrmMs_Get.mlngOutCD, "####0")
                         lbl店舗NmFrom.Text = gFrmMs_Get.mstrOutNM
                         If gudt項目Data(C_店舗).mintCopyFlag = 1 Then
@@ -168,12 +168,12 @@ Partial Public Class mFrmMT1502
                             lbl店舗NmTo.Text = lbl店舗NmFrom.Text
                         End If
                         Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
-                    Case 2
+                    Case C_店舗T
                         txt店舗To.Text = Format(gFrmMs_Get.mlngOutCD, "####0")
                         lbl店舗NmTo.Text = gFrmMs_Get.mstrOutNM
                         Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
 
-                    Case 7
+                    Case C_大分F
                         txt大分類From.Text = Format(gFrmMs_Get.mlngOutCD, "####0")
                         lbl大分類NmFrom.Text = gFrmMs_Get.mstrOutNM
                         If gudt項目Data(C_大分).mintCopyFlag = 1 Then
@@ -182,12 +182,12 @@ Partial Public Class mFrmMT1502
                         End If
                         Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
 
-                    Case 8
+                    Case C_大分T
                         txt大分類To.Text = Format(gFrmMs_Get.mlngOutCD, "####0")
                         lbl大分類NmTo.Text = gFrmMs_Get.mstrOutNM
                         Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
 
-                    Case 9
+                    Case C_分類F
                         txt分類From.Text = Format(gFrmMs_Get.mlngOutCD, "####0")
                         lbl分類NmFrom.Text = gFrmMs_Get.mstrOutNM
                         If gudt項目Data(C_分類).mintCopyFlag = 1 Then
@@ -196,12 +196,12 @@ Partial Public Class mFrmMT1502
                         End If
                         Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
 
-                    Case 10
+                    Case C_分類T
                         txt分類To.Text = Format(gFrmMs_Get.mlngOutCD, "####0")
                         lbl分類NmTo.Text = gFrmMs_Get.mstrOutNM
                         Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
 
-                    Case 11
+                    Case C_部門F
                         txt部門From.Text = Format(gFrmMs_Get.mlngOutCD, "####0")
                         lbl部門NmFrom.Text = gFrmMs_Get.mstrOutNM
                         If gudt項目Data(C_部門).mintCopyFlag = 1 Then
@@ -210,12 +210,12 @@ Partial Public Class mFrmMT1502
                         End If
                         Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
 
-                    Case 12
+                    Case C_部門T
                         txt部門To.Text = Format(gFrmMs_Get.mlngOutCD, "####0")
                         lbl部門NmTo.Text = gFrmMs_Get.mstrOutNM
                         Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
 
-                    Case 13
+                    Case C_仕入先F
                         txt仕入先From.Text = Format(gFrmMs_Get.mlngOutCD, "######0")
                         lbl仕入先NmFrom.Text = gFrmMs_Get.mstrOutNM
                         If gudt項目Data(C_仕入先).mintCopyFlag = 1 Then
@@ -224,12 +224,12 @@ Partial Public Class mFrmMT1502
                         End If
                         Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
 
-                    Case 14
+                    Case C_仕入先T
                         txt仕入先To.Text = Format(gFrmMs_Get.mlngOutCD, "######0")
                         lbl仕入先NmTo.Text = gFrmMs_Get.mstrOutNM
                         Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
 
-                    Case 15
+                    Case C_メーカーF
                         txtメーカーFrom.Text = Format(gFrmMs_Get.mlngOutCD, "#########0")
                         lblメーカーNmFrom.Text = gFrmMs_Get.mstrOutNM
                         If gudt項目Data(C_メーカー).mintCopyFlag = 1 Then
@@ -238,12 +238,12 @@ Partial Public Class mFrmMT1502
                         End If
                         Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
 
-                    Case 16
+                    Case C_メーカーT
                         txtメーカーTo.Text = Format(gFrmMs_Get.mlngOutCD, "#########0")
                         lblメーカーNmTo.Text = gFrmMs_Get.mstrOutNM
                         Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
 
-                    Case 17
+                    Case C_商品F
                         txt商品From.Text = Format(gFrmMs_Get.mlngOutCD, "#############0")
                         lbl商品NmFrom.Text = gFrmMs_Get.mstrOutNM
                         If gudt項目Data(C_商品).mintCopyFlag = 1 Then
@@ -252,25 +252,25 @@ Partial Public Class mFrmMT1502
                         End If
                         Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
 
-                    Case 18
+                    Case C_商品T
                         txt商品To.Text = Format(gFrmMs_Get.mlngOutCD, "#############0")
                         lbl商品NmTo.Text = gFrmMs_Get.mstrOutNM
                         Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
 
-                    Case 19
+                    Case C_得意先F
                         txt得意先From.Text = Format(gFrmMs_Get.mlngOutCD, "#############0")
                         lbl得意先NmFrom.Text = gFrmMs_Get.mstrOutNM
-                        If gudt項目Data(10).mintCopyFlag = 1 Then
+                        If gudt項目Data(C_得意先).mintCopyFlag = 1 Then
                             txt得意先To.Text = txt得意先From.Text
                             lbl得意先NmTo.Text = lbl得意先NmFrom.Text
                         End If
                         Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
 
-                    Case 20
+                    Case C_得意先T
                         txt得意先To.Text = Format(gFrmMs_Get.mlngOutCD, "#############0")
                         lbl得意先NmTo.Text = gFrmMs_Get.mstrOutNM
                         Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
-                    Case 21
+                    Case C_担当者F
                         txt担当者From.Text = Format(gFrmMs_Get.mlngOutCD, "#############0")
                         lbl担当者NmFrom.Text = gFrmMs_Get.mstrOutNM
                         If gudt項目Data(C_担当者).mintCopyFlag = 1 Then
@@ -279,25 +279,25 @@ Partial Public Class mFrmMT1502
                         End If
                         Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
 
-                    Case 22
+                    Case C_担当者T
                         txt担当者To.Text = Format(gFrmMs_Get.mlngOutCD, "#############0")
                         lbl担当者NmTo.Text = gFrmMs_Get.mstrOutNM
                         Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
 
-                    Case 23
+                    Case C_クラスF
                         txtクラスFrom.Text = Format(gFrmMs_Get.mlngOutCD, "####0")
                         lblクラスNmFrom.Text = gFrmMs_Get.mstrOutNM
-                        If gudt項目Data(12).mintCopyFlag = 1 Then
+                        If gudt項目Data(C_クラス).mintCopyFlag = 1 Then
                             txtクラスTo.Text = txtクラスFrom.Text
                             lblクラスNmTo.Text = lblクラスNmFrom.Text
                         End If
                         Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
-                    Case 24
+                    Case C_クラスT
                         txtクラスTo.Text = Format(gFrmMs_Get.mlngOutCD, "####0")
                         lblクラスNmTo.Text = gFrmMs_Get.mstrOutNM
                         Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
 
-                    Case 91
+                    Case C_担当者変更
                         '2010/07/06 1階層目の担当者をとらない
                         ''frmMT1502の担当者によって集計レベルを書く
                         sub担当者変更(gFrmMs_Get.mlngOutCD, True)
@@ -316,7 +316,7 @@ Partial Public Class mFrmMT1502
 
         blnChk_Flag = False
 
-        If gudt項目Data(C_店舗).mintFlag <> 0 Then
+        If gudt項目Data(C_店舗).mintFlag <> pFlag.cFlag_OFF Then
             If gintIni処理店舗 <> 99999 Or gudt項目Data(C_店舗).mintToTxtFlag = 0 Then
                 blnChk_Flag = True
                 gFrmMs_Get.mintIn処理店舗 = CInt(txt店舗From.Text)
@@ -359,7 +359,7 @@ Partial Public Class mFrmMT1502
             'TAG[4]　年月ＴＯ　入力時
             'TAG[5]　日付ＦＲOＭ　入力時
             'TAG[6]　日付ＴＯ　入力時
-            Case 3
+            Case C_年月F
                 intYYMM = CInt(Format(mclMCalender.SelectionEnd, "yyyyMM"))       ''20060202
                 txt年月From.Text = Format(intYYMM, "0000/00")
                 Call subSYyyyMm_To_SDate()
@@ -370,18 +370,18 @@ Partial Public Class mFrmMT1502
                 txt年月From.Focus()
                 Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
 
-            Case 4
+            Case C_年月T
                 intYYMM = CInt(Format(mclMCalender.SelectionEnd, "yyyyMM"))   ''20060202
                 txt年月To.Text = Format(intYYMM, "0000/00")        ''20060202
                 Call subEYyyyMm_To_EDate()                  ''対象項目Ｔｏ終了年月 ==> Ｆｒｏｍ＿Ｔｏ終了日
                 txt年月To.Focus()
                 Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
 
-            Case 5
+            Case C_日付F
                 txt日付From.Text = Format(mclMCalender.SelectionEnd, "yyyy/MM/dd")     ''2006/03/16
                 txt日付From.Focus()
                 Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
-            Case 6
+            Case C_日付T
                 txt日付To.Text = Format(mclMCalender.SelectionEnd, "yyyy/MM/dd")
                 txt日付To.Focus()
                 Me.SelectNextControl(Me.ActiveControl, True, True, True, True)

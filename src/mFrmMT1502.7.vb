@@ -229,11 +229,11 @@ Partial Public Class mFrmMT1502
         Dim intBunrui_To As Integer
 
         '分類範囲設定
-        If gudt項目Data(5).mintFlag = 0 Then
+        If gudt項目Data(C_分類).mintFlag = pFlag.cFlag_OFF Then
             intBunrui_From = 0
             intBunrui_To = 9999
         Else
-            If gudt項目Data(5).mintToTxtFlag = 0 Then
+            If gudt項目Data(C_分類).mintToTxtFlag = 0 Then
                 intBunrui_From = CInt(txt分類From.Text)
                 intBunrui_To = CInt(txt分類From.Text)
             Else
@@ -243,12 +243,12 @@ Partial Public Class mFrmMT1502
         End If
 
         '部門範囲設定
-        If gudt項目Data(6).mintFlag = 0 Then
+        If gudt項目Data(C_部門).mintFlag = pFlag.cFlag_OFF Then
             ' The department bounds are built the same way and go in as the last two arguments.
             intBumon_From = 0
             intBumon_To = 9999
         Else
-            If gudt項目Data(6).mintToTxtFlag = 0 Then
+            If gudt項目Data(C_部門).mintToTxtFlag = 0 Then
                 intBumon_From = CInt(txt部門From.Text)
                 intBumon_To = CInt(txt部門From.Text)
             Else
@@ -666,7 +666,7 @@ Partial Public Class mFrmMT1502
         ' name.
         fncclass_Nm_Get = ""
 
-        If gudt項目Data(12).mintFlag = 1 Then
+        If gudt項目Data(C_クラス).mintFlag = pFlag.cFlag_ON Then
 
             item(0) = intCd
 
@@ -692,7 +692,7 @@ Partial Public Class mFrmMT1502
             'FROM 空白チェック
             If txtクラスFrom.Text = Nothing Then
                 '初期表示項目のセット
-                txtクラスFrom.Text = gudt項目Data(12).mlngInitFrom
+                txtクラスFrom.Text = gudt項目Data(C_クラス).mlngInitFrom
                 ' In VB, comparing Text to Nothing is also true for an empty string. An empty box
                 ' gets the initial value, and mblnERR_On makes the next LostFocus skip its check.
                 lblクラスNmFrom.Text = fncclass_Nm_Get(CInt(txtクラスFrom.Text))

@@ -24,7 +24,7 @@ Partial Public Class mFrmMT1502
         If mblnChk_Cancel Or txtクラスTo.NnsErrValue Then       '取消の時
         Else
             If txtクラスTo.Text = Nothing Then
-                txtクラスTo.Text = CStr(gudt項目Data(12).mlngInitTo)
+                txtクラスTo.Text = CStr(gudt項目Data(C_クラス).mlngInitTo)
                 lblクラスNmTo.Text = fncclass_Nm_Get((txtクラスTo.Text))
                 mblnERR_On = True
             Else
@@ -68,7 +68,7 @@ Partial Public Class mFrmMT1502
 
         ' Only Enter with a code other than blank or "0" asks for a copy. The copy into the end
         ' field happens when focus leaves, not on the key press.
-        If gudt項目Data(12).mintCopyFlag = 1 Then           'コピーが有り
+        If gudt項目Data(C_クラス).mintCopyFlag = 1 Then           'コピーが有り
 
             If e.KeyCode = Keys.Enter Then      'ENTERキーが押された場合
 
@@ -96,7 +96,7 @@ Partial Public Class mFrmMT1502
     Private Sub lblクラス_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblクラス.MouseClick
 
         '範囲新規（ｿｰｽのコピー）
-        If gudt項目Data(12).mintToTxtFlag = 1 Then
+        If gudt項目Data(C_クラス).mintToTxtFlag = 1 Then
             'クラス終了がテキストボックスの場合処理なし
         Else
             ' Runs only when the class end field is not a text box (mintToTxtFlag other than 1).
@@ -120,7 +120,7 @@ Partial Public Class mFrmMT1502
         ' While the list is open, the combo is widened over the text box and name label.
         ' DropDownClosed shrinks it back to a 19-wide button at C_Left_B. The paired offsets must
         ' be kept in step.
-        cboクラスFrom.SetBounds(gudt項目Data(12).mintPosX + C_Left_A, gudt項目Data(12).mintPosY, C_ComboBoxWidth, 20)
+        cboクラスFrom.SetBounds(gudt項目Data(C_クラス).mintPosX + C_Left_A, gudt項目Data(C_クラス).mintPosY, C_ComboBoxWidth, C_ComboBoxHeight)
         cboクラスFrom.MaxDropDownItems = 10
     End Sub
 
@@ -135,7 +135,7 @@ Partial Public Class mFrmMT1502
     '''
     '''************************************************************************************
     Private Sub cboクラスFrom_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboクラスFrom.DropDownClosed
-        cboクラスFrom.SetBounds(gudt項目Data(12).mintPosX + C_Left_B, gudt項目Data(12).mintPosY, 19, 20)
+        cboクラスFrom.SetBounds(gudt項目Data(C_クラス).mintPosX + C_Left_B, gudt項目Data(C_クラス).mintPosY, C_ComboBoxWidth_Org, C_ComboBoxHeight)
         cboクラスFrom.Refresh()
         ' After a start pick, input moves on to the end code.
         txtクラスTo.Focus()
@@ -152,12 +152,12 @@ Partial Public Class mFrmMT1502
     ''
     ''************************************************************************************
     Private Sub cboクラスTo_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboクラスTo.DropDown
-        cboクラスTo.SetBounds(gudt項目Data(12).mintPosX + C_Left_D, gudt項目Data(12).mintPosY, C_ComboBoxWidth, 20)
+        cboクラスTo.SetBounds(gudt項目Data(C_クラス).mintPosX + C_Left_D, gudt項目Data(C_クラス).mintPosY, C_ComboBoxWidth, C_ComboBoxHeight)
         cboクラスTo.MaxDropDownItems = 10
     End Sub
 
     Private Sub cboクラスTo_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboクラスTo.DropDownClosed
-        cboクラスTo.SetBounds(gudt項目Data(12).mintPosX + C_Left_E, gudt項目Data(12).mintPosY, 19, 20)
+        cboクラスTo.SetBounds(gudt項目Data(C_クラス).mintPosX + C_Left_E, gudt項目Data(C_クラス).mintPosY, C_ComboBoxWidth_Org, C_ComboBoxHeight)
         cboクラスTo.Refresh()
         ' Focusing the end box and then moving to the next tab stop makes txtクラスTo lose focus. Its
         ' LostFocus range check then runs against the picked code.
@@ -177,7 +177,7 @@ Partial Public Class mFrmMT1502
         txtクラスFrom.Text = Format(CInt(drvwTemp("CD")), "###0")
         lblクラスNmFrom.Text = CStr(drvwTemp("NM"))
         ' With the copy flag on, one pick fills both ends, giving a single-code range.
-        If gudt項目Data(12).mintCopyFlag = 1 Then
+        If gudt項目Data(C_クラス).mintCopyFlag = 1 Then
             txtクラスTo.Text = txtクラスFrom.Text
             lblクラスNmTo.Text = lblクラスNmFrom.Text
         End If
@@ -207,7 +207,7 @@ Partial Public Class mFrmMT1502
     Public Sub subコンボボックスデータ設定()
         'コンポボックスへのデータバインド
 
-        If gudt項目Data(1).mintFlag = 1 Then
+        If gudt項目Data(C_店舗).mintFlag = pFlag.cFlag_ON Then
             ' Each From/To pair is bound only when its item flag is 1. Both combos of a pair share
             ' one DataTable. On one form's BindingContext they share a CurrencyManager, so moving
             ' the selection in one moves the other.
@@ -216,44 +216,44 @@ Partial Public Class mFrmMT1502
             cbo店舗To.DataSource = gdtbTenpo	'ﾃﾞｰﾀｿｰｽの設定 
             cbo店舗To.DisplayMember = "NM"	'表示ﾒﾝﾊﾞの設定 
         End If
-        If gudt項目Data(4).mintFlag = 1 Then
+        If gudt項目Data(C_大分).mintFlag = pFlag.cFlag_ON Then
             cbo大分類From.DataSource = gdtbDbnri	'ﾃﾞｰﾀｿｰｽの設定 
             cbo大分類From.DisplayMember = "NM"	'表示ﾒﾝﾊﾞの設定 
             cbo大分類To.DataSource = gdtbDbnri	'ﾃﾞｰﾀｿｰｽの設定 
             cbo大分類To.DisplayMember = "NM"	'表示ﾒﾝﾊﾞの設定 
         End If
-        If gudt項目Data(5).mintFlag = 1 Then
+        If gudt項目Data(C_分類).mintFlag = pFlag.cFlag_ON Then
             cbo分類From.DataSource = gdtbBunri	'ﾃﾞｰﾀｿｰｽの設定 
             cbo分類From.DisplayMember = "NM"	'表示ﾒﾝﾊﾞの設定 
             cbo分類To.DataSource = gdtbBunri	'ﾃﾞｰﾀｿｰｽの設定 
             cbo分類To.DisplayMember = "NM"	'表示ﾒﾝﾊﾞの設定 
         End If
-        If gudt項目Data(6).mintFlag = 1 Then
+        If gudt項目Data(C_部門).mintFlag = pFlag.cFlag_ON Then
             cbo部門From.DataSource = gdtbBumon	'ﾃﾞｰﾀｿｰｽの設定 
             cbo部門From.DisplayMember = "NM"	'表示ﾒﾝﾊﾞの設定 
             cbo部門To.DataSource = gdtbBumon	'ﾃﾞｰﾀｿｰｽの設定 
             cbo部門To.DisplayMember = "NM"	'表示ﾒﾝﾊﾞの設定 
         End If
-        If gudt項目Data(7).mintFlag = 1 Then
+        If gudt項目Data(C_仕入先).mintFlag = pFlag.cFlag_ON Then
             cbo仕入先from.DataSource = gdtbSiire	'ﾃﾞｰﾀｿｰｽの設定 
             cbo仕入先from.DisplayMember = "NM"	'表示ﾒﾝﾊﾞの設定 
             cbo仕入先To.DataSource = gdtbSiire	'ﾃﾞｰﾀｿｰｽの設定 
             cbo仕入先To.DisplayMember = "NM"	'表示ﾒﾝﾊﾞの設定 
         End If
-        If gudt項目Data(8).mintFlag = 1 Then
+        If gudt項目Data(C_メーカー).mintFlag = pFlag.cFlag_ON Then
             cboメーカーFrom.DataSource = gdtbMaker
             cboメーカーFrom.DisplayMember = "NM"
             cboメーカーTo.DataSource = gdtbMaker
             cboメーカーTo.DisplayMember = "NM"
         End If
 
-        If gudt項目Data(11).mintFlag = 1 Then
+        If gudt項目Data(C_担当者).mintFlag = pFlag.cFlag_ON Then
             cbo担当者From.DataSource = gdtbTanto
             cbo担当者From.DisplayMember = "NM"
             cbo担当者To.DataSource = gdtbTanto
             cbo担当者To.DisplayMember = "NM"
         End If
-        If gudt項目Data(10).mintFlag = 1 Then
+        If gudt項目Data(C_得意先).mintFlag = pFlag.cFlag_ON Then
             cbo得意先From.DataSource = gdtbKmf	'ﾃﾞｰﾀｿｰｽの設定 
             cbo得意先From.DisplayMember = "NM"	'表示ﾒﾝﾊﾞの設定 
             cbo得意先to.DataSource = gdtbKmf	'ﾃﾞｰﾀｿｰｽの設定 
@@ -262,7 +262,7 @@ Partial Public Class mFrmMT1502
 
         ' Item indexes used on this screen: 1 店舗, 4 大分類, 5 分類, 6 部門, 7 仕入先, 8 メーカー, 9 商品, 10 得意先,
         ' 11 担当者, 12 クラス, 14 レポート, 15 レジ.
-        If gudt項目Data(12).mintFlag = 1 Then
+        If gudt項目Data(C_クラス).mintFlag = pFlag.cFlag_ON Then
             cboクラスFrom.DataSource = gdtbClass
             cboクラスFrom.DisplayMember = "NM"
             cboクラスTo.DataSource = gdtbClass
@@ -286,7 +286,7 @@ Partial Public Class mFrmMT1502
     ''
     ''************************************************************************************
     Private Sub subGdtbSyohn_To_cbo商品()
-        If gudt項目Data(9).mintFlag = 1 Then
+        If gudt項目Data(C_商品).mintFlag = pFlag.cFlag_ON Then
             cbo商品From.DataSource = gdtbSyohn
             cbo商品From.DisplayMember = "NM"
             cbo商品To.DataSource = gdtbSyohn
@@ -310,48 +310,48 @@ Partial Public Class mFrmMT1502
         ' show item 4's memo. Tags outside 1 to 22 leave lblMemo1 unchanged.
         Select Case intTag
 
-            Case 1, 2
+            Case C_店舗F, C_店舗T
                 '見出し設定
-                lblMemo1.Text = gudt項目Data(1).mstrMemo1
+                lblMemo1.Text = gudt項目Data(C_店舗).mstrMemo1
 
-            Case 3, 4
+            Case C_年月F, C_年月T
                 '見出し設定
-                lblMemo1.Text = gudt項目Data(2).mstrMemo1
+                lblMemo1.Text = gudt項目Data(C_年月).mstrMemo1
 
-            Case 5, 6
+            Case C_日付F, C_日付T
                 '見出し設定
-                lblMemo1.Text = gudt項目Data(3).mstrMemo1
+                lblMemo1.Text = gudt項目Data(C_日付).mstrMemo1
 
-            Case 7, 8
+            Case C_大分F, C_大分T
                 '見出し設定
-                lblMemo1.Text = gudt項目Data(4).mstrMemo1
+                lblMemo1.Text = gudt項目Data(C_大分).mstrMemo1
 
-            Case 9, 10
+            Case C_分類F, C_分類T
                 '見出し設定
-                lblMemo1.Text = gudt項目Data(5).mstrMemo1
+                lblMemo1.Text = gudt項目Data(C_分類).mstrMemo1
 
-            Case 11, 12
+            Case C_部門F, C_部門T
                 '見出し設定
-                lblMemo1.Text = gudt項目Data(6).mstrMemo1
+                lblMemo1.Text = gudt項目Data(C_部門).mstrMemo1
 
-            Case 13, 14
+            Case C_仕入先F, C_仕入先T
                 '見出し設定
-                lblMemo1.Text = gudt項目Data(7).mstrMemo1
+                lblMemo1.Text = gudt項目Data(C_仕入先).mstrMemo1
 
-            Case 15, 16
+            Case C_メーカーF, C_メーカーT
                 '見出し設定
-                lblMemo1.Text = gudt項目Data(8).mstrMemo1
-            Case 17, 18
+                lblMemo1.Text = gudt項目Data(C_メーカー).mstrMemo1
+            Case C_商品F, C_商品T
                 '見出し設定
-                lblMemo1.Text = gudt項目Data(9).mstrMemo1
+                lblMemo1.Text = gudt項目Data(C_商品).mstrMemo1
 
-            Case 19, 20
+            Case C_得意先F, C_得意先T
                 '見出し設定
-                lblMemo1.Text = gudt項目Data(10).mstrMemo1
+                lblMemo1.Text = gudt項目Data(C_得意先).mstrMemo1
 
-            Case 21, 22
+            Case C_担当者F, C_担当者T
                 '見出し設定
-                lblMemo1.Text = gudt項目Data(11).mstrMemo1
+                lblMemo1.Text = gudt項目Data(C_担当者).mstrMemo1
 
 
         End Select
@@ -374,7 +374,7 @@ Partial Public Class mFrmMT1502
         Dim dataRkey(0) As Object
 
         'グローバルで保持しているデータからセレクト
-        If gudt項目Data(8).mintFlag = 1 Then
+        If gudt項目Data(C_メーカー).mintFlag = pFlag.cFlag_ON Then
 
             dataRkey(0) = intCd
             drvwResult = gdtbMaker.Rows.Find(dataRkey)
@@ -413,7 +413,7 @@ Partial Public Class mFrmMT1502
             ' A blank start is replaced by the configured initial code and its name, and flagged
             ' so the next handler skips its checks.
             If txtメーカーFrom.Text = Nothing Then
-                txtメーカーFrom.Text = CStr(gudt項目Data(8).mlngInitFrom)
+                txtメーカーFrom.Text = CStr(gudt項目Data(C_メーカー).mlngInitFrom)
                 lblメーカーNmFrom.Text = fncmaker_Nm_Get((txtメーカーFrom.Text))
                 mblnERR_On = True
             Else
@@ -446,7 +446,7 @@ Partial Public Class mFrmMT1502
         If mblnChk_Cancel Or txtメーカーTo.NnsErrValue Then       '取消の時
         Else
             If txtメーカーTo.Text = Nothing Then
-                txtメーカーTo.Text = CStr(gudt項目Data(8).mlngInitTo)
+                txtメーカーTo.Text = CStr(gudt項目Data(C_メーカー).mlngInitTo)
                 lblメーカーNmTo.Text = fncmaker_Nm_Get((txtメーカーTo.Text))
                 mblnERR_On = True
             Else
@@ -480,7 +480,7 @@ Partial Public Class mFrmMT1502
     ''
     ''************************************************************************************
     Private Sub txtメーカーFrom_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtメーカーFrom.KeyDown
-        If gudt項目Data(8).mintCopyFlag = 1 Then
+        If gudt項目Data(C_メーカー).mintCopyFlag = 1 Then
             ' Home also requests the copy here, unlike the class field, which reacts to Enter
             ' only.
             If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Home Then      'ENTERキーが押された場合
@@ -504,7 +504,7 @@ Partial Public Class mFrmMT1502
     ''************************************************************************************
     Private Sub lblメーカー_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblメーカー.MouseClick
         'メーカー終了がテキストボックス以外の時
-        If gudt項目Data(8).mintToTxtFlag <> 1 Then
+        If gudt項目Data(C_メーカー).mintToTxtFlag <> 1 Then
             subタグ処理()
         End If
     End Sub
@@ -519,12 +519,12 @@ Partial Public Class mFrmMT1502
     ''
     ''************************************************************************************
     Private Sub cboメーカーFrom_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboメーカーFrom.DropDown
-        cboメーカーFrom.SetBounds(gudt項目Data(8).mintPosX + C_Left_A, gudt項目Data(8).mintPosY, C_ComboBoxWidth, 20)
+        cboメーカーFrom.SetBounds(gudt項目Data(C_メーカー).mintPosX + C_Left_A, gudt項目Data(C_メーカー).mintPosY, C_ComboBoxWidth, C_ComboBoxHeight)
         cboメーカーFrom.MaxDropDownItems = 10
     End Sub
 
     Private Sub cboメーカーFrom_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboメーカーFrom.DropDownClosed
-        cboメーカーFrom.SetBounds(gudt項目Data(8).mintPosX + C_Left_B, gudt項目Data(8).mintPosY, 19, 20)
+        cboメーカーFrom.SetBounds(gudt項目Data(C_メーカー).mintPosX + C_Left_B, gudt項目Data(C_メーカー).mintPosY, C_ComboBoxWidth_Org, C_ComboBoxHeight)
         cboメーカーFrom.Refresh()
         txtメーカーTo.Focus()
 
@@ -541,14 +541,14 @@ Partial Public Class mFrmMT1502
     ''
     ''************************************************************************************
     Private Sub cboメーカーTo_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboメーカーTo.DropDown
-        cboメーカーTo.SetBounds(gudt項目Data(8).mintPosX + C_Left_D, gudt項目Data(8).mintPosY, C_ComboBoxWidth, 20)
+        cboメーカーTo.SetBounds(gudt項目Data(C_メーカー).mintPosX + C_Left_D, gudt項目Data(C_メーカー).mintPosY, C_ComboBoxWidth, C_ComboBoxHeight)
         cboメーカーTo.MaxDropDownItems = 10
 
     End Sub
 
 
     Private Sub cboメーカーTo_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboメーカーTo.DropDownClosed
-        cboメーカーTo.SetBounds(gudt項目Data(8).mintPosX + C_Left_E, gudt項目Data(8).mintPosY, 19, 20)
+        cboメーカーTo.SetBounds(gudt項目Data(C_メーカー).mintPosX + C_Left_E, gudt項目Data(C_メーカー).mintPosY, C_ComboBoxWidth_Org, C_ComboBoxHeight)
         cboメーカーTo.Refresh()
         txtメーカーTo.Focus()
         Me.SelectNextControl(ActiveControl, True, True, True, True)
@@ -564,7 +564,7 @@ Partial Public Class mFrmMT1502
         ' "########0" behaves like "###0": CD 5 gives "5" and never pads with zeros.
         txtメーカーFrom.Text = Format(CInt(drvwTemp("CD")), "########0")
         lblメーカーNmFrom.Text = CStr(drvwTemp("NM"))
-        If gudt項目Data(8).mintCopyFlag = 1 Then
+        If gudt項目Data(C_メーカー).mintCopyFlag = 1 Then
             txtメーカーTo.Text = txtメーカーFrom.Text
             lblメーカーNmTo.Text = lblメーカーNmFrom.Text
         End If
@@ -591,14 +591,14 @@ Partial Public Class mFrmMT1502
         Else
             ' No name lookup exists for registers; only the code is filled and copied.
             If txtレジFrom.Text = Nothing Then
-                txtレジFrom.Text = CStr(gudt項目Data(15).mlngInitFrom)
+                txtレジFrom.Text = CStr(gudt項目Data(C_レジ).mlngInitFrom)
                 mblnERR_On = True
             End If
             ' Unlike the maker and supplier fields, the copy here needs no key press. Any nonzero
             ' start is copied whenever the copy flag is 1. The test is numeric, so "00" counts as
             ' zero and is not copied.
             If CInt(txtレジFrom.Text) <> 0 Then
-                If gudt項目Data(15).mintCopyFlag = 1 Then
+                If gudt項目Data(C_レジ).mintCopyFlag = 1 Then
                     txtレジTo.Text = txtレジFrom.Text
                 End If
             End If
@@ -619,7 +619,7 @@ Partial Public Class mFrmMT1502
         If mblnChk_Cancel Or txtレジTo.NnsErrValue Then       '取消の時
         Else
             If txtレジTo.Text = Nothing Then
-                txtレジTo.Text = CStr(gudt項目Data(15).mlngInitTo)
+                txtレジTo.Text = CStr(gudt項目Data(C_レジ).mlngInitTo)
                 mblnERR_On = True
             End If
             '開始＞終了の時
@@ -643,14 +643,14 @@ Partial Public Class mFrmMT1502
         If mblnChk_Cancel Or txtレポートFrom.NnsErrValue Then       '取消の時
         Else
             If txtレポートFrom.Text = Nothing Then
-                txtレポートFrom.Text = CStr(gudt項目Data(14).mlngInitFrom)
+                txtレポートFrom.Text = CStr(gudt項目Data(C_レポート).mlngInitFrom)
                 mblnERR_On = True
             End If
             ' This test is on the text, not the number. "0" is not copied, but "00" is copied,
             ' whereas the register field treats "00" as zero.
             If txtレポートFrom.Text = "0" Then
             Else
-                If gudt項目Data(14).mintCopyFlag = 1 Then
+                If gudt項目Data(C_レポート).mintCopyFlag = 1 Then
                     txtレポートTo.Text = txtレポートFrom.Text
                 End If
             End If
@@ -668,7 +668,7 @@ Partial Public Class mFrmMT1502
         If mblnChk_Cancel Or txtレポートTo.NnsErrValue Then       '取消の時
         Else
             If txtレポートTo.Text = Nothing Then
-                txtレポートTo.Text = CStr(gudt項目Data(14).mlngInitTo)
+                txtレポートTo.Text = CStr(gudt項目Data(C_レポート).mlngInitTo)
                 mblnERR_On = True
             End If
             '開始＞終了の時
@@ -703,7 +703,7 @@ Partial Public Class mFrmMT1502
         Dim dataRkey(0) As Object
 
         'グローバルで保持しているデータからセレクト
-        If gudt項目Data(7).mintFlag = 1 Then
+        If gudt項目Data(C_仕入先).mintFlag = pFlag.cFlag_ON Then
 
             dataRkey(0) = intCd
             drvwResult = gdtbSiire.Rows.Find(dataRkey)
@@ -740,7 +740,7 @@ Partial Public Class mFrmMT1502
             ' A blank start is replaced by the configured initial code and its name, and flagged
             ' so the next handler skips its checks.
             If txt仕入先From.Text = Nothing Then
-                txt仕入先From.Text = CStr(gudt項目Data(7).mlngInitFrom)
+                txt仕入先From.Text = CStr(gudt項目Data(C_仕入先).mlngInitFrom)
                 lbl仕入先NmFrom.Text = fncSiire_Nm_Get((txt仕入先From.Text))
                 mblnERR_On = True
             Else
@@ -773,7 +773,7 @@ Partial Public Class mFrmMT1502
         If mblnChk_Cancel Or txt仕入先To.NnsErrValue Then       '取消の時
         Else
             If txt仕入先To.Text = Nothing Then
-                txt仕入先To.Text = CStr(gudt項目Data(7).mlngInitTo)
+                txt仕入先To.Text = CStr(gudt項目Data(C_仕入先).mlngInitTo)
                 lbl仕入先NmTo.Text = fncSiire_Nm_Get((txt仕入先To.Text))
                 mblnERR_On = True
             Else
@@ -807,7 +807,7 @@ Partial Public Class mFrmMT1502
     ''
     ''************************************************************************************
     Private Sub txt仕入先From_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt仕入先From.KeyDown
-        If gudt項目Data(7).mintCopyFlag = 1 Then
+        If gudt項目Data(C_仕入先).mintCopyFlag = 1 Then
             ' Enter or Home with a start other than blank or "0" asks the LostFocus handler to
             ' copy it to the end field.
             If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Home Then      'ENTERキーが押された場合
@@ -831,7 +831,7 @@ Partial Public Class mFrmMT1502
     ''************************************************************************************
     Private Sub lbl仕入先_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lbl仕入先.MouseClick
         '仕入先終了がテキストボックス以外の時
-        If gudt項目Data(7).mintToTxtFlag <> 1 Then
+        If gudt項目Data(C_仕入先).mintToTxtFlag <> 1 Then
             ' Runs only when the supplier end field is not a text box.
             subタグ処理()
         End If

@@ -19,7 +19,7 @@ Partial Public Class mFrmMT1502
 
         ' While the list is open, the combo is widened to C_ComboBoxWidth so the entries can be
         ' read. DropDownClosed shrinks it back to a 19-pixel button.
-        cbo仕入先from.SetBounds(gudt項目Data(7).mintPosX + C_Left_A, gudt項目Data(7).mintPosY, C_ComboBoxWidth, 20) 'MOD 2016/02/02
+        cbo仕入先from.SetBounds(gudt項目Data(C_仕入先).mintPosX + C_Left_A, gudt項目Data(C_仕入先).mintPosY, C_ComboBoxWidth, C_ComboBoxHeight) 'MOD 2016/02/02
         cbo仕入先from.MaxDropDownItems = 10 'ADD 2013/05/21
     End Sub
 
@@ -27,7 +27,7 @@ Partial Public Class mFrmMT1502
 
         ' This moves the combo back to the C_Left_B offset beside the text box and restores its
         ' 19-pixel width.
-        cbo仕入先from.SetBounds(gudt項目Data(7).mintPosX + C_Left_B, gudt項目Data(7).mintPosY, 19, 20) 'MOD 2016/02/02
+        cbo仕入先from.SetBounds(gudt項目Data(C_仕入先).mintPosX + C_Left_B, gudt項目Data(C_仕入先).mintPosY, C_ComboBoxWidth_Org, C_ComboBoxHeight) 'MOD 2016/02/02
         cbo仕入先from.Refresh()
 
         txt仕入先To.Focus()
@@ -35,13 +35,13 @@ Partial Public Class mFrmMT1502
 
     Private Sub cbo仕入先To_DropDown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbo仕入先To.DropDown
 
-        cbo仕入先To.SetBounds(gudt項目Data(7).mintPosX + C_Left_D, gudt項目Data(7).mintPosY, C_ComboBoxWidth, 20) 'MOD 2016/02/02
+        cbo仕入先To.SetBounds(gudt項目Data(C_仕入先).mintPosX + C_Left_D, gudt項目Data(C_仕入先).mintPosY, C_ComboBoxWidth, C_ComboBoxHeight) 'MOD 2016/02/02
         cbo仕入先To.MaxDropDownItems = 10 'ADD 2013/05/21
     End Sub
 
     Private Sub cbo仕入先To_DropDownClosed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbo仕入先To.DropDownClosed
 
-        cbo仕入先To.SetBounds(gudt項目Data(7).mintPosX + C_Left_E, gudt項目Data(7).mintPosY, 19, 20) 'MOD 2016/02/02
+        cbo仕入先To.SetBounds(gudt項目Data(C_仕入先).mintPosX + C_Left_E, gudt項目Data(C_仕入先).mintPosY, C_ComboBoxWidth_Org, C_ComboBoxHeight) 'MOD 2016/02/02
         cbo仕入先To.Refresh()
 
         txt仕入先To.Focus()
@@ -64,7 +64,7 @@ Partial Public Class mFrmMT1502
 
         ' With mintCopyFlag set to 1, choosing a From supplier also sets the To supplier to the
         ' same code and name.
-        If gudt項目Data(7).mintCopyFlag = 1 Then
+        If gudt項目Data(C_仕入先).mintCopyFlag = 1 Then
             txt仕入先To.Text = txt仕入先From.Text
             lbl仕入先NmTo.Text = lbl仕入先NmFrom.Text
         End If
@@ -131,7 +131,7 @@ Partial Public Class mFrmMT1502
 
             ' When mintToTxtFlag is 0, the To month always follows the From month, and the To date
             ' is recalculated from it.
-            If gudt項目Data(2).mintToTxtFlag = 0 Then
+            If gudt項目Data(C_年月).mintToTxtFlag = 0 Then
 
                 txt年月To.Text = txt年月From.Text
                 Call subEYyyyMm_To_EDate()
@@ -159,7 +159,7 @@ Partial Public Class mFrmMT1502
 
     Private Sub txt年月From_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt年月From.KeyDown
 
-        If gudt項目Data(2).mintCopyFlag = 1 Then
+        If gudt項目Data(C_年月).mintCopyFlag = 1 Then
 
             If e.KeyCode = Keys.Enter Then
 
@@ -251,7 +251,7 @@ Partial Public Class mFrmMT1502
     Private Sub lbl年月_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lbl年月.MouseClick
 
         ' When mintToTxtFlag is 1, clicking the label does nothing.
-        If gudt項目Data(2).mintToTxtFlag <> 1 Then
+        If gudt項目Data(C_年月).mintToTxtFlag <> 1 Then
             If IsDate(Format(Val(Replace(txt年月From.Text, "/", "")) * 100 + 1, "0000/00/00")) Then
                 mclMCalender.SelectionEnd = Format(CInt(Replace(txt年月From.Text, "/", "")) * 100 + 1, "0000/00/00")
             Else
@@ -260,7 +260,7 @@ Partial Public Class mFrmMT1502
 
             ' The active control's Tag is set before subタグ処理 runs. The date label uses a different
             ' value.
-            Me.ActiveControl.Tag = 3
+            Me.ActiveControl.Tag = C_年月F
 
             subタグ処理()
             mclMCalender.Focus()
@@ -388,7 +388,7 @@ Partial Public Class mFrmMT1502
 
     Private Sub txt日付From_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt日付From.KeyDown
 
-        If gudt項目Data(3).mintCopyFlag = 1 Then
+        If gudt項目Data(C_日付).mintCopyFlag = 1 Then
 
             If e.KeyCode = Keys.Enter Then
 
@@ -474,14 +474,14 @@ Partial Public Class mFrmMT1502
     Private Sub lbl日付_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lbl日付.MouseClick
 
         '日付時タグ処理
-        If gudt項目Data(3).mintToTxtFlag <> 1 Then
+        If gudt項目Data(C_日付).mintToTxtFlag <> 1 Then
             If IsDate(txt日付From.Text) Then
                 mclMCalender.SelectionEnd = txt日付From.Text
             Else
                 mclMCalender.SelectionEnd = Format(gintSTART_Date, "0000/00/00")
             End If
 
-            Me.ActiveControl.Tag = 5
+            Me.ActiveControl.Tag = C_日付F
 
             subタグ処理()
             mclMCalender.Focus()
@@ -530,7 +530,7 @@ Partial Public Class mFrmMT1502
         Dim aryFindCol(0) As Object      'キー検索用
         Dim drwBind As DataRow          '行データ                
         fncBunri_Nm_Get = ""
-        If gudt項目Data(5).mintFlag = 1 Then
+        If gudt項目Data(C_分類).mintFlag = pFlag.cFlag_ON Then
             aryFindCol(0) = intCd
             drwBind = gdtbBunri.Rows.Find(aryFindCol)
             If drwBind Is Nothing = False Then
@@ -555,7 +555,7 @@ Partial Public Class mFrmMT1502
                 ' An empty classification falls back to the configured initial From value, and its
                 ' name is looked up again. This is still treated as an error pass, but focus is
                 ' not returned.
-                txt分類From.Text = gudt項目Data(5).mlngInitFrom                '初期値セット
+                txt分類From.Text = gudt項目Data(C_分類).mlngInitFrom                '初期値セット
                 lbl分類NmFrom.Text = fncBunri_Nm_Get(CInt(txt分類From.Text))
                 mblnERR_On = True
             Else
@@ -596,7 +596,7 @@ Partial Public Class mFrmMT1502
             If txt分類To.Text = Nothing Then
 
                 ' An empty To classification falls back to the configured initial To value.
-                txt分類To.Text = gudt項目Data(5).mlngInitTo
+                txt分類To.Text = gudt項目Data(C_分類).mlngInitTo
                 lbl分類NmTo.Text = fncBunri_Nm_Get(CInt(txt分類To.Text))
                 mblnERR_On = True
             Else
@@ -633,7 +633,7 @@ Partial Public Class mFrmMT1502
 
     End Sub
     Private Sub txt分類From_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt分類From.KeyDown
-        If gudt項目Data(5).mintCopyFlag = 1 Then
+        If gudt項目Data(C_分類).mintCopyFlag = 1 Then
             ' Home triggers the copy as well as Enter. An entry of "0" is accepted but is never
             ' copied to the To field.
             If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Home Then
@@ -652,7 +652,7 @@ Partial Public Class mFrmMT1502
 
     Private Sub lbl分類_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lbl分類.MouseClick
 
-        If gudt項目Data(5).mintToTxtFlag <> 1 Then
+        If gudt項目Data(C_分類).mintToTxtFlag <> 1 Then
             Call subタグ処理()
         End If
     End Sub
@@ -663,14 +663,14 @@ Partial Public Class mFrmMT1502
 
     Private Sub cbo分類From_DropDown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbo分類From.DropDown
 
-        cbo分類From.SetBounds(gudt項目Data(5).mintPosX + C_Left_A, gudt項目Data(5).mintPosY, C_ComboBoxWidth, 20) 'MOD 2016/02/02
+        cbo分類From.SetBounds(gudt項目Data(C_分類).mintPosX + C_Left_A, gudt項目Data(C_分類).mintPosY, C_ComboBoxWidth, C_ComboBoxHeight) 'MOD 2016/02/02
         cbo分類From.MaxDropDownItems = 10 'ADD 2013/05/21
 
     End Sub
 
     Private Sub cbo分類From_DropDownClosed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbo分類From.DropDownClosed
 
-        cbo分類From.SetBounds(gudt項目Data(5).mintPosX + C_Left_B, gudt項目Data(5).mintPosY, 19, 20) 'MOD 2016/02/02
+        cbo分類From.SetBounds(gudt項目Data(C_分類).mintPosX + C_Left_B, gudt項目Data(C_分類).mintPosY, C_ComboBoxWidth_Org, C_ComboBoxHeight) 'MOD 2016/02/02
         cbo分類From.Refresh()
 
         ' Closing the From list moves focus to the To code box, as the supplier combo does.
@@ -679,13 +679,13 @@ Partial Public Class mFrmMT1502
     End Sub
 
     Private Sub cbo分類To_DropDown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbo分類To.DropDown
-        cbo分類To.SetBounds(gudt項目Data(5).mintPosX + C_Left_D, gudt項目Data(5).mintPosY, C_ComboBoxWidth, 20) 'MOD 2016/02/02
+        cbo分類To.SetBounds(gudt項目Data(C_分類).mintPosX + C_Left_D, gudt項目Data(C_分類).mintPosY, C_ComboBoxWidth, C_ComboBoxHeight) 'MOD 2016/02/02
         cbo分類To.MaxDropDownItems = 10 'ADD 2013/05/21
     End Sub
 
     Private Sub cbo分類To_DropDownClosed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbo分類To.DropDownClosed
 
-        cbo分類To.SetBounds(gudt項目Data(5).mintPosX + C_Left_E, gudt項目Data(5).mintPosY, 19, 20) 'MOD 2016/02/02
+        cbo分類To.SetBounds(gudt項目Data(C_分類).mintPosX + C_Left_E, gudt項目Data(C_分類).mintPosY, C_ComboBoxWidth_Org, C_ComboBoxHeight) 'MOD 2016/02/02
         cbo分類To.Refresh()
         cbo分類To.Focus()
         ' Focus goes to the combo first, so SelectNextControl moves on from the To classification.
@@ -702,7 +702,7 @@ Partial Public Class mFrmMT1502
         txt分類From.Text = Format(CInt(drwRowBind("CD")), "###0")
         lbl分類NmFrom.Text = CStr(drwRowBind("NM"))
 
-        If gudt項目Data(5).mintCopyFlag = 1 Then
+        If gudt項目Data(C_分類).mintCopyFlag = 1 Then
             txt分類To.Text = txt分類From.Text
             lbl分類NmTo.Text = lbl分類NmFrom.Text
         End If
