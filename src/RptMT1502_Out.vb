@@ -509,8 +509,6 @@ Public Class RptMT1502_Out
         '   戻値：無し
         '==========================================================================================
 
-        Dim intColumnCount As Integer = gdtbMain.Columns.Count
-        Dim intRCnt As Integer 'DB値取得用
         ' The upper bound 3 gives four elements, indexes 0 to 3, one for each key column of
         ' gdtbKyaku.
         Dim objNewUserKeyK(3) As Object
@@ -525,7 +523,6 @@ Public Class RptMT1502_Out
         Dim udrKyaku As DataRow
         Dim objFindTENPO(0) As Object
 
-        intRCnt = 0
 
         ' A group's footers print only after the next row has been fetched (or EOF returned), so
         ' the previous row is taken in here. mintTenpo is then the store of the group the footers
@@ -756,7 +753,6 @@ Public Class RptMT1502_Out
 
 
     Private Sub Detail_Format(ByVal sender As Object, ByVal e As System.EventArgs) Handles Detail.Format
-        Dim objColor As System.Drawing.Color
         If gintRbnFlag1 = 1 Then
             ' The backslash splits the bookmark into a store level and a department level under
             ' it. Bookmarks are added only when gintRbnFlag1 is 1.
@@ -764,12 +760,11 @@ Public Class RptMT1502_Out
 
         End If
 
-        ' Even counts get Gainsboro. Odd counts get the default Color value in objColor, which is
-        ' never assigned.
+        ' Even counts get Gainsboro, odd counts Color.Empty.
         If i Mod 2 = 0 Then
             Me.Detail.BackColor = System.Drawing.Color.Gainsboro
         Else
-            Me.Detail.BackColor = objColor
+            Me.Detail.BackColor = System.Drawing.Color.Empty
         End If
 
         i = i + 1

@@ -27,7 +27,7 @@ Partial Public Class mFrmMT1502
         Dim strNm As String = ""
         ' A name is looked up only when the product item's mintFlag is 1. Otherwise, or for a code
         ' missing from gdtbSyohn, the result is "". Rows.Find needs a primary key on the table.
-        If gudt項目Data(CInt(gudtKmTo.商品)).mintFlag = pFlag.cFlag_ON Then
+        If gudt項目Data(gudtKmTo.商品).mintFlag = pFlag.cFlag_ON Then
             Dim objParam(0) As Object
             objParam(0) = intCd
             Dim drSelect As DataRow = gdtbSyohn.Rows.Find(objParam)
@@ -55,7 +55,7 @@ Partial Public Class mFrmMT1502
             '未処理
         Else
             If txt商品From.Text = Nothing Then
-                txt商品From.Text = CStr(gudt項目Data(CInt(gudtKmFr.商品)).mlngInitFrom)
+                txt商品From.Text = CStr(gudt項目Data(gudtKmFr.商品).mlngInitFrom)
                 lbl商品NmFrom.Text = fncSyohn_Nm_Get(CLng(txt商品From.Text))
                 ' Filling the default counts like an error, so the next LostFocus is skipped just
                 ' as after a failed check.
@@ -96,7 +96,7 @@ Partial Public Class mFrmMT1502
             '未処理
         Else
             If txt商品To.Text = Nothing Then
-                txt商品To.Text = CStr(gudt項目Data(CInt(gudtKmTo.商品)).mlngInitTo)
+                txt商品To.Text = CStr(gudt項目Data(gudtKmTo.商品).mlngInitTo)
                 lbl商品NmTo.Text = fncSyohn_Nm_Get(CLng(txt商品To.Text))
                 mblnERR_On = True
             Else
@@ -128,7 +128,7 @@ Partial Public Class mFrmMT1502
     End Sub
 
     Private Sub txt商品From_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt商品From.KeyDown
-        If gudt項目Data(CInt(gudtKmFr.商品)).mintCopyFlag = 1 Then
+        If gudt項目Data(gudtKmFr.商品).mintCopyFlag = 1 Then
             If e.KeyCode = Keys.Enter Then
                 ' Empty and "0" never arm the From-to-To copy.
                 If txt商品From.Text = Nothing Then
@@ -143,7 +143,7 @@ Partial Public Class mFrmMT1502
     End Sub
 
     Private Sub lbl商品_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lbl商品.MouseClick
-        If gudt項目Data(CInt(gudtKmTo.商品)).mintToTxtFlag = 1 Then
+        If gudt項目Data(gudtKmTo.商品).mintToTxtFlag = 1 Then
             '未処理
         Else
             subタグ処理()
@@ -159,14 +159,14 @@ Partial Public Class mFrmMT1502
             ' Opened, the combo widens to 202 at posX + 152; closed, it shrinks to a 19-wide
             ' button at posX + 335. Both end at posX + 354 (152 + 202 = 335 + 19), so the list
             ' opens leftward from the button.
-            .SetBounds(gudt項目Data(CInt(gudtKmTo.商品)).mintPosX + C_Left_A, gudt項目Data(CInt(gudtKmTo.商品)).mintPosY, C_ComboBoxWidth, C_ComboBoxHeight)
+            .SetBounds(gudt項目Data(gudtKmTo.商品).mintPosX + C_Left_A, gudt項目Data(gudtKmTo.商品).mintPosY, C_ComboBoxWidth, C_ComboBoxHeight)
             .MaxDropDownItems = 10
         End With
     End Sub
 
     Private Sub cbo商品From_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo商品From.DropDownClosed
         With cbo商品From
-            .SetBounds(gudt項目Data(CInt(gudtKmTo.商品)).mintPosX + C_Left_B, gudt項目Data(CInt(gudtKmTo.商品)).mintPosY, C_ComboBoxWidth_Org, C_ComboBoxHeight)
+            .SetBounds(gudt項目Data(gudtKmTo.商品).mintPosX + C_Left_B, gudt項目Data(gudtKmTo.商品).mintPosY, C_ComboBoxWidth_Org, C_ComboBoxHeight)
             .Refresh()
             ' After the From list closes, focus moves on to the To text box.
             txt商品To.Focus()
@@ -178,14 +178,14 @@ Partial Public Class mFrmMT1502
         subGdtbSyohn_To_cbo商品()
         With cbo商品To
             ' Same alignment for To: 387 + 202 = 570 + 19 = 589.
-            .SetBounds(gudt項目Data(CInt(gudtKmTo.商品)).mintPosX + C_Left_D, gudt項目Data(CInt(gudtKmTo.商品)).mintPosY, C_ComboBoxWidth, C_ComboBoxHeight)
+            .SetBounds(gudt項目Data(gudtKmTo.商品).mintPosX + C_Left_D, gudt項目Data(gudtKmTo.商品).mintPosY, C_ComboBoxWidth, C_ComboBoxHeight)
             .MaxDropDownItems = 10
         End With
     End Sub
 
     Private Sub cbo商品To_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo商品To.DropDownClosed
         With cbo商品To
-            .SetBounds(gudt項目Data(CInt(gudtKmTo.商品)).mintPosX + C_Left_E, gudt項目Data(CInt(gudtKmTo.商品)).mintPosY, C_ComboBoxWidth_Org, C_ComboBoxHeight)
+            .SetBounds(gudt項目Data(gudtKmTo.商品).mintPosX + C_Left_E, gudt項目Data(gudtKmTo.商品).mintPosY, C_ComboBoxWidth_Org, C_ComboBoxHeight)
             .Refresh()
             ' Focus goes to txt商品To and then moves past it, so txt商品To gets a LostFocus and the
             ' range check runs against the value just picked.
@@ -200,7 +200,7 @@ Partial Public Class mFrmMT1502
         ' The format has no padding and always at least one digit: 0 gives "0", 1234 gives "1234".
         txt商品From.Text = Format(CLng(drSyoh.Item("CD")), "################0")
         lbl商品NmFrom.Text = drSyoh.Item("NM")
-        If gudt項目Data(CInt(gudtKmTo.商品)).mintCopyFlag = 1 Then
+        If gudt項目Data(gudtKmTo.商品).mintCopyFlag = 1 Then
             txt商品To.Text = txt商品From.Text
             lbl商品NmTo.Text = lbl商品NmFrom.Text
         End If
@@ -220,12 +220,12 @@ Partial Public Class mFrmMT1502
             '未処理
         Else
             If txt委託From.Text = Nothing Then
-                txt委託From.Text = CStr(gudt項目Data(CInt(gudtKmFr.委託)).mlngInitFrom)
+                txt委託From.Text = CStr(gudt項目Data(gudtKmFr.委託).mlngInitFrom)
                 mblnERR_On = True
             End If
             ' Unlike the other From fields, copying here needs no Enter; it happens every time
             ' checks run and the copy flag is 1.
-            If gudt項目Data(CInt(gudtKmFr.委託)).mintCopyFlag = 1 Then
+            If gudt項目Data(gudtKmFr.委託).mintCopyFlag = 1 Then
                 txt委託To.Text = txt委託From.Text
             End If
             mblnFromTo = False
@@ -246,7 +246,7 @@ Partial Public Class mFrmMT1502
             '未処理
         Else
             If txt委託To.Text = Nothing Then
-                txt委託To.Text = CStr(gudt項目Data(CInt(gudtKmTo.委託)).mlngInitTo)
+                txt委託To.Text = CStr(gudt項目Data(gudtKmTo.委託).mlngInitTo)
                 mblnERR_On = True
             End If
             ' Compared as Integer, the same way as store codes.
@@ -462,7 +462,7 @@ Partial Public Class mFrmMT1502
     Private Function fncTenpo_Nm_Get(ByVal intCd As Integer) As String
         Dim strNm As String = ""
         ' Same rule as the product lookup, using gdtbTenpo and an Integer code.
-        If gudt項目Data(CInt(gudtKmTo.店舗)).mintFlag = pFlag.cFlag_ON Then
+        If gudt項目Data(gudtKmTo.店舗).mintFlag = pFlag.cFlag_ON Then
             Dim objParam(0) As Object
             objParam(0) = intCd
             Dim drSelect As DataRow = gdtbTenpo.Rows.Find(objParam)
@@ -486,7 +486,7 @@ Partial Public Class mFrmMT1502
             '未処理
         Else
             If txt店舗From.Text = Nothing Then
-                txt店舗From.Text = CStr(gudt項目Data(CInt(gudtKmFr.店舗)).mlngInitFrom)
+                txt店舗From.Text = CStr(gudt項目Data(gudtKmFr.店舗).mlngInitFrom)
                 lbl店舗NmFrom.Text = fncTenpo_Nm_Get(CInt(txt店舗From.Text))
                 mblnERR_On = True
             Else
@@ -520,7 +520,7 @@ Partial Public Class mFrmMT1502
             '未処理
         Else
             If txt店舗To.Text = Nothing Then
-                txt店舗To.Text = CStr(gudt項目Data(CInt(gudtKmTo.店舗)).mlngInitTo)
+                txt店舗To.Text = CStr(gudt項目Data(gudtKmTo.店舗).mlngInitTo)
                 lbl店舗NmTo.Text = fncTenpo_Nm_Get(CInt(txt店舗To.Text))
                 ' The focus is kept on To after filling its default.
                 txt店舗To.Focus()
@@ -552,7 +552,7 @@ Partial Public Class mFrmMT1502
     End Sub
 
     Private Sub txt店舗From_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt店舗From.KeyDown
-        If gudt項目Data(CInt(gudtKmFr.店舗)).mintCopyFlag = 1 Then
+        If gudt項目Data(gudtKmFr.店舗).mintCopyFlag = 1 Then
             If e.KeyCode = Keys.Enter Then
                 If txt店舗From.Text = Nothing Then
                     '未処理
@@ -566,7 +566,7 @@ Partial Public Class mFrmMT1502
     End Sub
 
     Private Sub lbl店舗_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lbl店舗.MouseClick
-        If gudt項目Data(CInt(gudtKmTo.店舗)).mintToTxtFlag = 1 Then
+        If gudt項目Data(gudtKmTo.店舗).mintToTxtFlag = 1 Then
             '未処理
         Else
             subタグ処理()
@@ -575,14 +575,14 @@ Partial Public Class mFrmMT1502
 
     Private Sub cbo店舗From_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo店舗From.DropDown
         With cbo店舗From
-            .SetBounds(gudt項目Data(CInt(gudtKmTo.店舗)).mintPosX + C_Left_A, gudt項目Data(CInt(gudtKmTo.店舗)).mintPosY, C_ComboBoxWidth, C_ComboBoxHeight)
+            .SetBounds(gudt項目Data(gudtKmTo.店舗).mintPosX + C_Left_A, gudt項目Data(gudtKmTo.店舗).mintPosY, C_ComboBoxWidth, C_ComboBoxHeight)
             .MaxDropDownItems = 10
         End With
     End Sub
 
     Private Sub cbo店舗From_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo店舗From.DropDownClosed
         With cbo店舗From
-            .SetBounds(gudt項目Data(CInt(gudtKmTo.店舗)).mintPosX + C_Left_B, gudt項目Data(CInt(gudtKmTo.店舗)).mintPosY, C_ComboBoxWidth_Org, C_ComboBoxHeight)
+            .SetBounds(gudt項目Data(gudtKmTo.店舗).mintPosX + C_Left_B, gudt項目Data(gudtKmTo.店舗).mintPosY, C_ComboBoxWidth_Org, C_ComboBoxHeight)
             .Refresh()
             txt店舗To.Focus()
         End With
@@ -590,14 +590,14 @@ Partial Public Class mFrmMT1502
 
     Private Sub cbo店舗To_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo店舗To.DropDown
         With cbo店舗To
-            .SetBounds(gudt項目Data(CInt(gudtKmTo.店舗)).mintPosX + C_Left_D, gudt項目Data(CInt(gudtKmTo.店舗)).mintPosY, C_ComboBoxWidth, C_ComboBoxHeight)
+            .SetBounds(gudt項目Data(gudtKmTo.店舗).mintPosX + C_Left_D, gudt項目Data(gudtKmTo.店舗).mintPosY, C_ComboBoxWidth, C_ComboBoxHeight)
             .MaxDropDownItems = 10
         End With
     End Sub
 
     Private Sub cbo店舗To_DropDownClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbo店舗To.DropDownClosed
         With cbo店舗To
-            .SetBounds(gudt項目Data(CInt(gudtKmTo.店舗)).mintPosX + C_Left_E, gudt項目Data(CInt(gudtKmTo.店舗)).mintPosY, C_ComboBoxWidth_Org, C_ComboBoxHeight)
+            .SetBounds(gudt項目Data(gudtKmTo.店舗).mintPosX + C_Left_E, gudt項目Data(gudtKmTo.店舗).mintPosY, C_ComboBoxWidth_Org, C_ComboBoxHeight)
             .Refresh()
             ' Same as the product To list: moving past txt店舗To runs its range check.
             txt店舗To.Focus()
@@ -611,7 +611,7 @@ Partial Public Class mFrmMT1502
         Dim drTenpo As DataRow = gdtbTenpo.Rows(cbo店舗From.SelectedIndex)
         txt店舗From.Text = Format(CInt(drTenpo.Item("CD")), "####0")
         lbl店舗NmFrom.Text = drTenpo.Item("NM")
-        If gudt項目Data(CInt(gudtKmTo.店舗)).mintCopyFlag = 1 Then
+        If gudt項目Data(gudtKmTo.店舗).mintCopyFlag = 1 Then
             txt店舗To.Text = txt店舗From.Text
             lbl店舗NmTo.Text = lbl店舗NmFrom.Text
         End If
@@ -627,7 +627,7 @@ Partial Public Class mFrmMT1502
     Private Function fnckmf_Nm_Get(ByVal intCd As Long) As String
         Dim strNm As String = ""
         ' Same rule, keyed on the 仕入先 item's mintFlag and gdtbKmf.
-        If gudt項目Data(CInt(gudtKmTo.仕入先)).mintFlag = pFlag.cFlag_ON Then
+        If gudt項目Data(gudtKmTo.仕入先).mintFlag = pFlag.cFlag_ON Then
             Dim objParam(0) As Object
             objParam(0) = intCd
             Dim drSelect As DataRow = gdtbKmf.Rows.Find(objParam)
@@ -652,7 +652,7 @@ Partial Public Class mFrmMT1502
             '未処理
         Else
             If txt得意先From.Text = Nothing Then
-                txt得意先From.Text = CStr(gudt項目Data(CInt(gudtKmFr.仕入先)).mlngInitFrom)
+                txt得意先From.Text = CStr(gudt項目Data(gudtKmFr.仕入先).mlngInitFrom)
                 lbl得意先NmFrom.Text = fnckmf_Nm_Get(CLng(txt得意先From.Text))
                 mblnERR_On = True
             Else

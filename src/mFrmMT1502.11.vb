@@ -360,7 +360,6 @@ Partial Public Class mFrmMT1502
     ''' </summary>
     Private Sub sub担当者変更(ByVal lngTanto_CD As Long, ByVal blnCheck As Boolean)
 
-        Dim volValue As Boolean
 
         mblnERR_On = False      '///　フィールドエラーフラグ
 
@@ -371,9 +370,7 @@ Partial Public Class mFrmMT1502
             ' The lookup is scoped to the company from the ini settings.
             gobjTanto.mintKAISYA = gintIni会社
             gobjTanto.mlngCD = lngTanto_CD
-            volValue = gobjTanto.fncTANTO_Check()
-
-            If volValue Then
+            If gobjTanto.fncTANTO_Check() Then
 
                 ' Header slot 8 takes the code padded to five digits (42 becomes "00042"), and
                 ' slot 9 takes the name.

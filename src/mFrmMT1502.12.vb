@@ -33,11 +33,11 @@ Partial Public Class mFrmMT1502
             ' checkbox follows mintToTxtFlag. With any other value, only the From box gets
             ' that store, and the range checkbox is cleared.
             If gintIni処理店舗 = 99999 Then
-                CType(Me.txt店舗From, System.Windows.Forms.TextBox).Text = gudt項目Data(C_店舗).mlngInitFrom
-                CType(Me.txt店舗To, System.Windows.Forms.TextBox).Text = gudt項目Data(C_店舗).mlngInitTo
+                Me.txt店舗From.Text = gudt項目Data(C_店舗).mlngInitFrom
+                Me.txt店舗To.Text = gudt項目Data(C_店舗).mlngInitTo
                 '店舗名表示
-                Me.lbl店舗NmFrom.Text = fncTenpo_Nm_Get(CType(Me.txt店舗From, System.Windows.Forms.TextBox).Text)
-                Me.lbl店舗NmTo.Text = fncTenpo_Nm_Get(CType(Me.txt店舗To, System.Windows.Forms.TextBox).Text)
+                Me.lbl店舗NmFrom.Text = fncTenpo_Nm_Get(Me.txt店舗From.Text)
+                Me.lbl店舗NmTo.Text = fncTenpo_Nm_Get(Me.txt店舗To.Text)
                 ' 1 means the store field is a range, so the range checkbox is ticked.
                 If gudt項目Data(C_店舗).mintToTxtFlag = 1 Then '店舗範囲指定
                     Me.chk1_2.Checked = True
@@ -143,16 +143,16 @@ Partial Public Class mFrmMT1502
         If gudt項目Data(C_大分).mintFlag = pFlag.cFlag_ON Then      '処理ID=1で大分類使用のとき
 
             ' Name lookups run after the boxes are filled, because they read the box text.
-            Me.lbl大分類NmFrom.Text = fncDbnri_Nm_Get(CType(Me.txt大分類From, System.Windows.Forms.TextBox).Text)
-            Me.lbl大分類NmTo.Text = fncDbnri_Nm_Get(CType(Me.txt大分類To, System.Windows.Forms.TextBox).Text)
+            Me.lbl大分類NmFrom.Text = fncDbnri_Nm_Get(Me.txt大分類From.Text)
+            Me.lbl大分類NmTo.Text = fncDbnri_Nm_Get(Me.txt大分類To.Text)
         End If
         '********************************************************************************
         '        分類Initialize
         '********************************************************************************
         If gudt項目Data(C_分類).mintFlag = pFlag.cFlag_ON Then      '処理ID=1で分類使用のとき
 
-            Me.lbl分類NmFrom.Text = fncBunri_Nm_Get(CType(Me.txt分類From, System.Windows.Forms.TextBox).Text)
-            Me.lbl分類NmTo.Text = fncBunri_Nm_Get(CType(Me.txt分類To, System.Windows.Forms.TextBox).Text)
+            Me.lbl分類NmFrom.Text = fncBunri_Nm_Get(Me.txt分類From.Text)
+            Me.lbl分類NmTo.Text = fncBunri_Nm_Get(Me.txt分類To.Text)
         End If
 
         '********************************************************************************
@@ -160,8 +160,8 @@ Partial Public Class mFrmMT1502
         '********************************************************************************
         If gudt項目Data(C_部門).mintFlag = pFlag.cFlag_ON Then      '処理ID=1で部門使用のとき
 
-            Me.lbl部門NmFrom.Text = fncBumon_Nm_Get(CType(Me.txt部門From, System.Windows.Forms.TextBox).Text)
-            Me.lbl部門NmTo.Text = fncBumon_Nm_Get(CType(Me.txt部門To, System.Windows.Forms.TextBox).Text)
+            Me.lbl部門NmFrom.Text = fncBumon_Nm_Get(Me.txt部門From.Text)
+            Me.lbl部門NmTo.Text = fncBumon_Nm_Get(Me.txt部門To.Text)
         End If
 
         '********************************************************************************
@@ -169,8 +169,8 @@ Partial Public Class mFrmMT1502
         '********************************************************************************
         If gudt項目Data(C_仕入先).mintFlag = pFlag.cFlag_ON Then      '処理ID=1で仕入先使用のとき
 
-            Me.lbl仕入先NmFrom.Text = fncSiire_Nm_Get(CType(Me.txt仕入先From, System.Windows.Forms.TextBox).Text)
-            Me.lbl仕入先NmTo.Text = fncSiire_Nm_Get(CType(Me.txt仕入先To, System.Windows.Forms.TextBox).Text)
+            Me.lbl仕入先NmFrom.Text = fncSiire_Nm_Get(Me.txt仕入先From.Text)
+            Me.lbl仕入先NmTo.Text = fncSiire_Nm_Get(Me.txt仕入先To.Text)
 
         End If
 
@@ -179,8 +179,8 @@ Partial Public Class mFrmMT1502
         '********************************************************************************
         If gudt項目Data(C_メーカー).mintFlag = pFlag.cFlag_ON Then      '処理ID=1でメーカー使用のとき
 
-            Me.lblメーカーNmFrom.Text = fncmaker_Nm_Get(CType(Me.txtメーカーFrom, System.Windows.Forms.TextBox).Text)
-            Me.lblメーカーNmTo.Text = fncmaker_Nm_Get(CType(Me.txtメーカーTo, System.Windows.Forms.TextBox).Text)
+            Me.lblメーカーNmFrom.Text = fncmaker_Nm_Get(Me.txtメーカーFrom.Text)
+            Me.lblメーカーNmTo.Text = fncmaker_Nm_Get(Me.txtメーカーTo.Text)
         End If
 
         '********************************************************************************
@@ -188,8 +188,8 @@ Partial Public Class mFrmMT1502
         '********************************************************************************
         If gudt項目Data(C_商品).mintFlag = pFlag.cFlag_ON Then      '処理ID=1で商品使用のとき
 
-            Me.lbl商品NmFrom.Text = fncSyohn_Nm_Get(CType(Me.txt商品From, System.Windows.Forms.TextBox).Text)
-            Me.lbl商品NmTo.Text = fncSyohn_Nm_Get(CType(Me.txt商品To, System.Windows.Forms.TextBox).Text)
+            Me.lbl商品NmFrom.Text = fncSyohn_Nm_Get(Me.txt商品From.Text)
+            Me.lbl商品NmTo.Text = fncSyohn_Nm_Get(Me.txt商品To.Text)
 
         End If
 
@@ -198,8 +198,8 @@ Partial Public Class mFrmMT1502
         '********************************************************************************
         If gudt項目Data(C_得意先).mintFlag = pFlag.cFlag_ON Then      '処理ID=1で得意先使用のとき
 
-            Me.lbl得意先NmFrom.Text = fnckmf_Nm_Get(CType(Me.txt得意先From, System.Windows.Forms.TextBox).Text)
-            Me.lbl得意先NmTo.Text = fnckmf_Nm_Get(CType(Me.txt得意先To, System.Windows.Forms.TextBox).Text)
+            Me.lbl得意先NmFrom.Text = fnckmf_Nm_Get(Me.txt得意先From.Text)
+            Me.lbl得意先NmTo.Text = fnckmf_Nm_Get(Me.txt得意先To.Text)
         End If
 
         '********************************************************************************
@@ -207,8 +207,8 @@ Partial Public Class mFrmMT1502
         '********************************************************************************
         If gudt項目Data(C_担当者).mintFlag = pFlag.cFlag_ON Then      '処理ID=1で担当者使用のとき
 
-            Me.lbl担当者NmFrom.Text = fncTanto_Nm_Get(CType(Me.txt担当者From, System.Windows.Forms.TextBox).Text)
-            Me.lbl担当者NmTo.Text = fncTanto_Nm_Get(CType(Me.txt担当者To, System.Windows.Forms.TextBox).Text)
+            Me.lbl担当者NmFrom.Text = fncTanto_Nm_Get(Me.txt担当者From.Text)
+            Me.lbl担当者NmTo.Text = fncTanto_Nm_Get(Me.txt担当者To.Text)
         End If
 
         '********************************************************************************
@@ -216,8 +216,8 @@ Partial Public Class mFrmMT1502
         '********************************************************************************
         If gudt項目Data(C_クラス).mintFlag = pFlag.cFlag_ON Then      '処理ID=1でクラス使用のとき
 
-            Me.lblクラスNmFrom.Text = fncclass_Nm_Get(CType(Me.txtクラスFrom, System.Windows.Forms.TextBox).Text)
-            Me.lblクラスNmTo.Text = fncclass_Nm_Get(CType(Me.txtクラスTo, System.Windows.Forms.TextBox).Text)
+            Me.lblクラスNmFrom.Text = fncclass_Nm_Get(Me.txtクラスFrom.Text)
+            Me.lblクラスNmTo.Text = fncclass_Nm_Get(Me.txtクラスTo.Text)
         End If
 
         Me.mclMCalender.Visible = False         'カレンダー非表示

@@ -15,7 +15,6 @@ Partial Public Class mFrmMT1502
     ' //  ------------------------------------------------------------------------------- 
     Private Sub sub画面項目セット処理()
         Dim p As Integer
-        Dim intSp As Integer
         Dim iCnt As Integer
 
         ' Element 0 of gudt項目Data is not a range row. Only its mstrMemo1 is read here,
@@ -27,13 +26,12 @@ Partial Public Class mFrmMT1502
         ' and CInt rounds a half to the even number, so 30 gives 15, 29 gives 14 (from 14.5) and
         ' 31 gives 16 (from 15.5). Only values 1 to 15 match a Case below; higher values pass
         ' through the Select and do nothing.
-        intSp = 1
 
         '  該当する画面項目制御処理。
         '    -> mintFlag = 0 の場合、対象項目を非表示に設定。 1 の場合、項目名称等の設定処理
 
         '  画面項目制御処理で利用する繰り返しをループ
-        For p = intSp To CInt(mintMax_項目 / 2)
+        For p = 1 To CInt(mintMax_項目 / 2)
             ' The Select tests p and the data is read through iCnt. Both hold the same value, so
             ' Case n always reads element n of gudt項目Data.
             iCnt = p

@@ -61,7 +61,7 @@ Partial Public Class mFrmMT1502
         ' this handler.
         If Not mblnChk_Cancel And txt部門From.NnsErrValue = False Then
             '入力なしの場合、初期値セット
-            If CStr(txt部門From.Text) = Nothing Then
+            If txt部門From.Text = Nothing Then
                 txt部門From.Text = CStr(gudt項目Data(C_部門).mlngInitFrom)
                 lbl部門NmFrom.Text = fncBumon_Nm_Get(CInt(txt部門From.Text))
                 ' Filling in the default counts as an error only for the function-key flag below.
@@ -114,7 +114,7 @@ Partial Public Class mFrmMT1502
 
         If Not mblnChk_Cancel And txt部門To.NnsErrValue = False Then
             '入力なしの場合、初期値セット
-            If CStr(txt部門To.Text) = Nothing Then
+            If txt部門To.Text = Nothing Then
                 txt部門To.Text = CStr(gudt項目Data(C_部門).mlngInitTo)
                 lbl部門NmTo.Text = fncBumon_Nm_Get(CInt(txt部門To.Text))
                 mblnERR_On = True
@@ -161,9 +161,9 @@ Partial Public Class mFrmMT1502
             ' The department field arms the copy on Return or Home; the major category field arms
             ' it on Return only.
             If e.KeyCode = Keys.Return Or e.KeyCode = Keys.Home Then
-                If Not CStr(txt部門From.Text) = Nothing Then
+                If Not txt部門From.Text = Nothing Then
                     ' A blank or "0" From value never arms the copy into To.
-                    If Not CStr(txt部門From.Text) = "0" Then
+                    If Not txt部門From.Text = "0" Then
                         mblnFromTo = True
                     End If
                 End If
@@ -322,7 +322,7 @@ Partial Public Class mFrmMT1502
 
         If Not mblnChk_Cancel And txt大分類From.NnsErrValue = False Then
             '入力なしの場合、初期値セット
-            If CStr(txt大分類From.Text) = Nothing Then
+            If txt大分類From.Text = Nothing Then
                 txt大分類From.Text = CStr(gudt項目Data(C_大分).mlngInitFrom)
                 lbl大分類NmFrom.Text = fncDbnri_Nm_Get(CInt(txt大分類From.Text))
                 mblnERR_On = True
@@ -374,7 +374,7 @@ Partial Public Class mFrmMT1502
 
         If Not mblnChk_Cancel And txt大分類To.NnsErrValue = False Then
             '入力なしの場合、初期値セット
-            If CStr(txt大分類To.Text) = Nothing Then
+            If txt大分類To.Text = Nothing Then
                 txt大分類To.Text = CStr(gudt項目Data(C_大分).mlngInitTo)
                 lbl大分類NmTo.Text = fncDbnri_Nm_Get(CInt(txt大分類To.Text))
                 mblnERR_On = True
@@ -419,8 +419,8 @@ Partial Public Class mFrmMT1502
 
         If gudt項目Data(C_大分).mintCopyFlag = 1 Then          'コピー先なら
             If e.KeyCode = Keys.Return Then
-                If Not CStr(txt大分類From.Text) = Nothing Then
-                    If Not CStr(txt大分類From.Text) = "0" Then
+                If Not txt大分類From.Text = Nothing Then
+                    If Not txt大分類From.Text = "0" Then
                         mblnFromTo = True
                     End If
                 End If
@@ -528,8 +528,6 @@ Partial Public Class mFrmMT1502
     Private Sub subプリント実行処理()
 
         Const C_ソート順 As String = "TENPO , DBNRI , BUNRI , BUMON "
-        Dim dview As DataView
-        Dim dvKyaku As DataView
         Dim dtMatsu As DateTime
         Dim dtShukei As DateTime
         Dim dtMatsuNengetsu As DateTime
@@ -782,17 +780,15 @@ Partial Public Class mFrmMT1502
 
         With gdtbMain
 
-            dview = .DefaultView
             ' Both views use the same order (store, major category, category, department) so the
             ' sales and customer rows come out in matching order.
-            dview.Sort = C_ソート順
+            .DefaultView.Sort = C_ソート順
 
         End With
 
         With gdtbKyaku
 
-            dvKyaku = .DefaultView
-            dvKyaku.Sort = C_ソート順
+            .DefaultView.Sort = C_ソート順
 
         End With
 

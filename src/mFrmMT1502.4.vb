@@ -29,7 +29,7 @@ Partial Public Class mFrmMT1502
         ' never read. CInt and CBool throw InvalidCastException on text that does not convert, so
         ' one bad field stops the whole row.
         gudtチェックボックス項目Data(intIndex).mintFlag = CInt(strData(1))                   '項目有効フラグ
-        gudtチェックボックス項目Data(intIndex).mstrGbxNm = CStr(strData(2))                   'グループボックス名
+        gudtチェックボックス項目Data(intIndex).mstrGbxNm = strData(2)                   'グループボックス名
         gudtチェックボックス項目Data(intIndex).mintLocationX = CInt(strData(3))               'グループボックスのreflocationX
         gudtチェックボックス項目Data(intIndex).mintLocationY = CInt(strData(4))               'グループボックスのreflocationY
         gudtチェックボックス項目Data(intIndex).mintSizeWidth = CInt(strData(5))               'グループボックスのrefSizeWidth
@@ -37,27 +37,27 @@ Partial Public Class mFrmMT1502
         gudtチェックボックス項目Data(intIndex).mblnchkNm1Flag = CBool(strData(7))             '表示するかどうか
         gudtチェックボックス項目Data(intIndex).mintchkNm1_X = CInt(strData(8))                'ラベルの位置X
         gudtチェックボックス項目Data(intIndex).mintchkNm1_Y = CInt(strData(9))                'ラベルの位置Y
-        gudtチェックボックス項目Data(intIndex).mstrchkNm1 = CStr(strData(10))                 'ラベルの内容
+        gudtチェックボックス項目Data(intIndex).mstrchkNm1 = strData(10)                 'ラベルの内容
         gudtチェックボックス項目Data(intIndex).mblnchkNm2Flag = CBool(strData(11))            '表示するかどうか
         gudtチェックボックス項目Data(intIndex).mintchkNm2_X = CInt(strData(12))               'ラベルの位置X
         gudtチェックボックス項目Data(intIndex).mintchkNm2_Y = CInt(strData(13))               'ラベルの位置Y
-        gudtチェックボックス項目Data(intIndex).mstrchkNm2 = CStr(strData(14))                 'ラベルの内容
+        gudtチェックボックス項目Data(intIndex).mstrchkNm2 = strData(14)                 'ラベルの内容
         gudtチェックボックス項目Data(intIndex).mblnchkNm3Flag = CBool(strData(15))           '表示するかどうか
         gudtチェックボックス項目Data(intIndex).mintchkNm3_X = CInt(strData(16))              'ラベルの位置X
         gudtチェックボックス項目Data(intIndex).mintchkNm3_Y = CInt(strData(17))              'ラベルの位置Y
-        gudtチェックボックス項目Data(intIndex).mstrchkNm3 = CStr(strData(18))               'ラベルの内容
+        gudtチェックボックス項目Data(intIndex).mstrchkNm3 = strData(18)               'ラベルの内容
         gudtチェックボックス項目Data(intIndex).mblnchkNm4Flag = CBool(strData(19))           '表示するかどうか
         gudtチェックボックス項目Data(intIndex).mintchkNm4_X = CInt(strData(20))              'ラベルの位置X
         gudtチェックボックス項目Data(intIndex).mintchkNm4_Y = CInt(strData(21))           'ラベルの位置Y
-        gudtチェックボックス項目Data(intIndex).mstrchkNm4 = CStr(strData(22))             'ラベルの内容
+        gudtチェックボックス項目Data(intIndex).mstrchkNm4 = strData(22)             'ラベルの内容
         gudtチェックボックス項目Data(intIndex).mblnchkNm5Flag = CBool(strData(23))            '表示するかどうか
         gudtチェックボックス項目Data(intIndex).mintchkNm5_X = CInt(strData(24))           'ラベルの位置X
         gudtチェックボックス項目Data(intIndex).mintchkNm5_Y = CInt(strData(25))           'ラベルの位置Y
-        gudtチェックボックス項目Data(intIndex).mstrchkNm5 = CStr(strData(26))             'ラベルの内容
+        gudtチェックボックス項目Data(intIndex).mstrchkNm5 = strData(26)             'ラベルの内容
         gudtチェックボックス項目Data(intIndex).mblnchkNm6Flag = CBool(strData(27))          '表示するかどうか
         gudtチェックボックス項目Data(intIndex).mintchkNm6_X = CInt(strData(28))          'ラベルの位置X
         gudtチェックボックス項目Data(intIndex).mintchkNm6_Y = CInt(strData(29))          'ラベルの位置Y
-        gudtチェックボックス項目Data(intIndex).mstrchkNm6 = CStr(strData(30))           'ラベルの内容
+        gudtチェックボックス項目Data(intIndex).mstrchkNm6 = strData(30)           'ラベルの内容
 
     End Sub
 #End Region
@@ -76,7 +76,7 @@ Partial Public Class mFrmMT1502
         ' This uses the same field layout as the checkbox definition: at least 31 elements, index
         ' 0 unused, and fields 7, 11, 15, 19, 23 and 27 must convert with CBool.
         gudtラジオボックス項目Data(intIndex).mintFlag = CInt(strData(1))                   '項目有効フラグ
-        gudtラジオボックス項目Data(intIndex).mstrGbxNm = CStr(strData(2))                   'グループボックス名
+        gudtラジオボックス項目Data(intIndex).mstrGbxNm = strData(2)                   'グループボックス名
         gudtラジオボックス項目Data(intIndex).mintLocationX = CInt(strData(3))               'グループボックスのreflocationX
         gudtラジオボックス項目Data(intIndex).mintLocationY = CInt(strData(4))               'グループボックスのreflocationY
         gudtラジオボックス項目Data(intIndex).mintSizeWidth = CInt(strData(5))               'グループボックスのrefSizeWidth
@@ -84,27 +84,27 @@ Partial Public Class mFrmMT1502
         gudtラジオボックス項目Data(intIndex).mblnchkNm1Flag = CBool(strData(7))             '表示するかどうか
         gudtラジオボックス項目Data(intIndex).mintchkNm1_X = CInt(strData(8))                'ラベルの位置X
         gudtラジオボックス項目Data(intIndex).mintchkNm1_Y = CInt(strData(9))                'ラベルの位置Y
-        gudtラジオボックス項目Data(intIndex).mstrchkNm1 = CStr(strData(10))                 'ラベルの内容
+        gudtラジオボックス項目Data(intIndex).mstrchkNm1 = strData(10)                 'ラベルの内容
         gudtラジオボックス項目Data(intIndex).mblnchkNm2Flag = CBool(strData(11))            '表示するかどうか
         gudtラジオボックス項目Data(intIndex).mintchkNm2_X = CInt(strData(12))               'ラベルの位置X
         gudtラジオボックス項目Data(intIndex).mintchkNm2_Y = CInt(strData(13))               'ラベルの位置Y
-        gudtラジオボックス項目Data(intIndex).mstrchkNm2 = CStr(strData(14))                 'ラベルの内容
+        gudtラジオボックス項目Data(intIndex).mstrchkNm2 = strData(14)                 'ラベルの内容
         gudtラジオボックス項目Data(intIndex).mblnchkNm3Flag = CBool(strData(15))           '表示するかどうか
         gudtラジオボックス項目Data(intIndex).mintchkNm3_X = CInt(strData(16))              'ラベルの位置X
         gudtラジオボックス項目Data(intIndex).mintchkNm3_Y = CInt(strData(17))              'ラベルの位置Y
-        gudtラジオボックス項目Data(intIndex).mstrchkNm3 = CStr(strData(18))               'ラベルの内容
+        gudtラジオボックス項目Data(intIndex).mstrchkNm3 = strData(18)               'ラベルの内容
         gudtラジオボックス項目Data(intIndex).mblnchkNm4Flag = CBool(strData(19))           '表示するかどうか
         gudtラジオボックス項目Data(intIndex).mintchkNm4_X = CInt(strData(20))              'ラベルの位置X
         gudtラジオボックス項目Data(intIndex).mintchkNm4_Y = CInt(strData(21))           'ラベルの位置Y
-        gudtラジオボックス項目Data(intIndex).mstrchkNm4 = CStr(strData(22))             'ラベルの内容
+        gudtラジオボックス項目Data(intIndex).mstrchkNm4 = strData(22)             'ラベルの内容
         gudtラジオボックス項目Data(intIndex).mblnchkNm5Flag = CBool(strData(23))            '表示するかどうか
         gudtラジオボックス項目Data(intIndex).mintchkNm5_X = CInt(strData(24))           'ラベルの位置X
         gudtラジオボックス項目Data(intIndex).mintchkNm5_Y = CInt(strData(25))           'ラベルの位置Y
-        gudtラジオボックス項目Data(intIndex).mstrchkNm5 = CStr(strData(26))             'ラベルの内容
+        gudtラジオボックス項目Data(intIndex).mstrchkNm5 = strData(26)             'ラベルの内容
         gudtラジオボックス項目Data(intIndex).mblnchkNm6Flag = CBool(strData(27))          '表示するかどうか
         gudtラジオボックス項目Data(intIndex).mintchkNm6_X = CInt(strData(28))          'ラベルの位置X
         gudtラジオボックス項目Data(intIndex).mintchkNm6_Y = CInt(strData(29))          'ラベルの位置Y
-        gudtラジオボックス項目Data(intIndex).mstrchkNm6 = CStr(strData(30))           'ラベルの内容
+        gudtラジオボックス項目Data(intIndex).mstrchkNm6 = strData(30)           'ラベルの内容
 
     End Sub
 #End Region
@@ -122,7 +122,7 @@ Partial Public Class mFrmMT1502
 
         ' strData needs at least 19 elements, because index 18 is read last. Fields 13 and 14 go
         ' through CLng, so they accept values beyond the Integer range.
-        gudt項目Data(intIndex).mstrName = CStr(strData(1))                    'NAME
+        gudt項目Data(intIndex).mstrName = strData(1)                    'NAME
         gudt項目Data(intIndex).mintFlag = CInt(strData(2))                    'FLAG
         gudt項目Data(intIndex).mintKey = CInt(strData(3))                     'KEY
         gudt項目Data(intIndex).mintPosX = CInt(strData(4))                    'X座標
@@ -132,14 +132,14 @@ Partial Public Class mFrmMT1502
         gudt項目Data(intIndex).mintHome = CInt(strData(8))                    '遷移先
         gudt項目Data(intIndex).mintOrder = CInt(strData(9))                   'ORDER値
         gudt項目Data(intIndex).mintNoteFlag = CInt(strData(10))               '注釈使用
-        gudt項目Data(intIndex).mstrNoteContents = CStr(strData(11))           '注釈内容
+        gudt項目Data(intIndex).mstrNoteContents = strData(11)           '注釈内容
         gudt項目Data(intIndex).mintToTxtFlag = CInt(strData(12))              '項目連動
         gudt項目Data(intIndex).mlngInitFrom = CLng(strData(13))               '初期値From
         gudt項目Data(intIndex).mlngInitTo = CLng(strData(14))                 '初期値To
         gudt項目Data(intIndex).mintNnsMaxByte = CInt(strData(15))             '入力最大バイト
         gudt項目Data(intIndex).mintCopyFlag = CInt(strData(16))               '項目コピーフラグ
-        gudt項目Data(intIndex).mstrMemo1 = CStr(strData(17))                  '備考
-        gudt項目Data(intIndex).mstrMemo2 = CStr(strData(18))                 '備考
+        gudt項目Data(intIndex).mstrMemo1 = strData(17)                  '備考
+        gudt項目Data(intIndex).mstrMemo2 = strData(18)                 '備考
     End Sub
 #End Region
 
@@ -163,7 +163,7 @@ Partial Public Class mFrmMT1502
             Call Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
         ElseIf e.KeyCode = Keys.PageUp Then
             '[Page↑]キー
-            If CType(Me.txt店舗From, System.Windows.Forms.Control).Enabled = True Then
+            If Me.txt店舗From.Enabled = True Then
                 ' Searching backward from txt店舗To lands on the control that comes before it in tab
                 ' order, wrapping if needed.
                 Call Me.SelectNextControl(Me.txt店舗To, False, True, True, True)
@@ -195,7 +195,6 @@ Partial Public Class mFrmMT1502
     ''' </summary>
     ''' <remarks></remarks>
     Private Function subPDFFile_Out() As Integer
-        Dim strPDF_FileName As String = ""   ''#Issue863# ADD 20090929
 
         '********************************************************************************************
         ''#Issue863# 20090929 START *****************************************************
@@ -210,7 +209,6 @@ Partial Public Class mFrmMT1502
         ' completion message (29). Status 1 shows message 21, status 2 shows 23, and anything else
         ' shows 20.
         Call gobjCommDB.pfcCSV_Write_Main()
-        strPDF_FileName = gobjCommDB.mstrCSV_Write_File_Name
         Select Case gobjCommDB.mintCSV_Write_Status
             Case 0
                 With gobjCommDB
@@ -299,7 +297,6 @@ Partial Public Class mFrmMT1502
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub subＣＳＶ書出処理()
-        Dim strCSV_FileName As String = ""   ''#Issue863# ADD 20090929
 
         '指定ファイル名重複確認”よろしいですか？”
         With gobjCommDB
@@ -323,7 +320,6 @@ Partial Public Class mFrmMT1502
         gobjCommDB.mstrCSV_Write_Filter = "CSVファイル(*.csv)|*.CSV"
         gobjCommDB.mstrCSV_Write_Filter_Chk = ".CSV"
         Call gobjCommDB.pfcCSV_Write_Main()
-        strCSV_FileName = gobjCommDB.mstrCSV_Write_File_Name    ''#Issue863# ADD 20090929
         Select Case gobjCommDB.mintCSV_Write_Status
             Case 0
                 ' The header, title and item rows are written in that order, and each step runs

@@ -21,7 +21,6 @@ Partial Public Class mFrmMT1502
 	'* 備考　　　　　　　：
 	'------------------------------------------
 	Private Function fncCSV_Write_Item() As Boolean
-		Dim qty列数 As Integer
 		Dim qty行数 As Integer
 
 
@@ -32,7 +31,6 @@ Partial Public Class mFrmMT1502
 		Dim rec店舗売上 As DataRow
 		Dim strBuff作成 As String
 
-		qty列数 = gdtbMain.Columns.Count
 		qty行数 = 0
 
 		Dim objIFind店舗(0) As Object

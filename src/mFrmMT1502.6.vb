@@ -16,7 +16,6 @@ Partial Public Class mFrmMT1502
     ''=========================================================================
     Private Sub subHome_Key_Down(ByVal intKoumoku As Integer)
 
-        Dim i As Integer
         Dim intHome As Integer
 
         If intKoumoku = C_担当者変更 Then
@@ -29,7 +28,6 @@ Partial Public Class mFrmMT1502
         mstrCd = ""
         mstrNm = ""
         mintHomeFlag = 0
-        i = 0
 
         ''対象項目が年月の場合、カレンダーコントロールを表示する
         If intHome = 900 Then
@@ -64,7 +62,7 @@ Partial Public Class mFrmMT1502
                     If IsDate(Format(Val(Replace(txt年月From.Text, "/", "")) * 100 + 1, "0000/00/00")) = True Then
                         mclMCalender.SelectionEnd = Format(CInt(Replace(txt年月From.Text, "/", "")) * 100 + 1, "0000/00/00")
                     Else
-                        mclMCalender.SelectionEnd = Format(Int(gintSTART_Date), "0000/00/00")
+                        mclMCalender.SelectionEnd = Format(gintSTART_Date, "0000/00/00")
                     End If
 
                 Case C_年月T
@@ -73,7 +71,7 @@ Partial Public Class mFrmMT1502
                     If IsDate(Format(Val(Replace(txt年月To.Text, "/", "")) * 100 + 1, "0000/00/00")) = True Then
                         mclMCalender.SelectionEnd = Format(CInt(Replace(txt年月To.Text, "/", "")) * 100 + 1, "0000/00/00")
                     Else
-                        mclMCalender.SelectionEnd = Format(Int(gintSTART_Date), "0000/00/00")
+                        mclMCalender.SelectionEnd = Format(gintSTART_Date, "0000/00/00")
                     End If
 
                 Case C_日付F
@@ -111,7 +109,6 @@ Partial Public Class mFrmMT1502
         gFrmMs_Get.mlngInCond1_From = 0
         gFrmMs_Get.mlngInCond1_To = 0
 
-        i = 1
         gFrmMs_Get.mblnInCond2_Flag = False
         gFrmMs_Get.mstrInCond2_Name = ""
         gFrmMs_Get.mlngInCond2_From = 0

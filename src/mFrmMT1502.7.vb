@@ -65,8 +65,6 @@ Partial Public Class mFrmMT1502
 
     Private Sub subGetTenpoNM()
 
-        Dim stsql As String = ""
-        Dim vntWork() As Object
         ' CD is the only key, so the loaded names must have unique codes.
         Dim pky(0) As DataColumn                            '主キーエリア
 
@@ -83,8 +81,6 @@ Partial Public Class mFrmMT1502
 
     Private Sub subGetDbnriNM()
 
-        Dim stsql As String = ""
-        Dim vntWork() As Object
         Dim pky(0) As DataColumn                            '主キーエリア
 
         pky(0) = gdtbDbnri.Columns.Add("CD", GetType(Integer))
@@ -100,8 +96,6 @@ Partial Public Class mFrmMT1502
 
     Private Sub subGetBunriNM()
 
-        Dim stsql As String = ""
-        Dim vntWork() As Object
         Dim pky(0) As DataColumn                            '主キーエリア
 
         pky(0) = gdtbBunri.Columns.Add("CD", GetType(Integer))
@@ -117,8 +111,6 @@ Partial Public Class mFrmMT1502
 
     Private Sub subGetBumonNM()
 
-        Dim stsql As String = ""
-        Dim vntWork() As Object
         Dim pky(0) As DataColumn                            '主キーエリア
 
         pky(0) = gdtbBumon.Columns.Add("CD", GetType(Integer))
@@ -134,8 +126,6 @@ Partial Public Class mFrmMT1502
 
     Private Sub subGetSiireNM()
 
-        Dim stsql As String = ""
-        Dim vntWork() As Object
         Dim pky(0) As DataColumn                            '主キーエリア
 
         pky(0) = gdtbSiire.Columns.Add("CD", GetType(Integer))
@@ -151,8 +141,6 @@ Partial Public Class mFrmMT1502
 
     Private Sub subGetMakerNM()
 
-        Dim stsql As String = ""
-        Dim vntWork() As Object
         Dim pky(0) As DataColumn                            '主キーエリア
 
         pky(0) = gdtbMaker.Columns.Add("CD", GetType(Integer))
@@ -169,8 +157,6 @@ Partial Public Class mFrmMT1502
 
     Private Sub subGetTantoNM()
 
-        Dim stsql As String = ""
-        Dim vntWork() As Object
         Dim pky(0) As DataColumn                            '主キーエリア
 
         ' The key is Long here and in the product and Kmf tables, unlike the Integer keys of the
@@ -189,8 +175,6 @@ Partial Public Class mFrmMT1502
 
     Private Sub subGetSyohnNM()
 
-        Dim stsql As String = ""
-        Dim vntWork() As Object
         Dim pky(0) As DataColumn                            '主キーエリア
 
 
@@ -267,8 +251,6 @@ Partial Public Class mFrmMT1502
 
     Private Sub subGetKmfNM()
 
-        Dim stsql As String = ""
-        Dim vntWork() As Object
         Dim pky(0) As DataColumn                            '主キーエリア
 
         pky(0) = gdtbKmf.Columns.Add("CD", GetType(Long))
@@ -292,8 +274,6 @@ Partial Public Class mFrmMT1502
 
     Private Sub subGetclassNM()
 
-        Dim stsql As String = ""
-        Dim vntWork() As Object
         Dim pky(0) As DataColumn                            '主キーエリア
 
         pky(0) = gdtbClass.Columns.Add("CD", GetType(Integer))

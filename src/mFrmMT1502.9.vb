@@ -92,7 +92,7 @@ Partial Public Class mFrmMT1502
         If IsDate(Format(Val(Replace(txt年月From.Text, "/", "")) * 100 + 1, "0000/00/00")) Then
             mclMCalender.SelectionEnd = Format(CInt(Replace(txt年月From.Text, "/", "")) * 100 + 1, "0000/00/00")
         Else
-            mclMCalender.SelectionEnd = Format(Int(gintSTART_Date), "0000/00/00")
+            mclMCalender.SelectionEnd = Format(gintSTART_Date, "0000/00/00")
         End If
 
         subタグ処理()
@@ -184,7 +184,7 @@ Partial Public Class mFrmMT1502
         If IsDate(Format(Val(Replace(txt年月To.Text, "/", "")) * 100 + 1, "0000/00/00")) Then
             mclMCalender.SelectionEnd = Format(CInt(Replace(txt年月To.Text, "/", "")) * 100 + 1, "0000/00/00")
         Else
-            mclMCalender.SelectionEnd = Format(Int(gintSTART_Date), "0000/00/00")
+            mclMCalender.SelectionEnd = Format(gintSTART_Date, "0000/00/00")
         End If
 
         subタグ処理()
@@ -255,7 +255,7 @@ Partial Public Class mFrmMT1502
             If IsDate(Format(Val(Replace(txt年月From.Text, "/", "")) * 100 + 1, "0000/00/00")) Then
                 mclMCalender.SelectionEnd = Format(CInt(Replace(txt年月From.Text, "/", "")) * 100 + 1, "0000/00/00")
             Else
-                mclMCalender.SelectionEnd = Format(Int(gintSTART_Date), "0000/00/00")
+                mclMCalender.SelectionEnd = Format(gintSTART_Date, "0000/00/00")
             End If
 
             ' The active control's Tag is set before subタグ処理 runs. The date label uses a different

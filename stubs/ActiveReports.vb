@@ -157,14 +157,14 @@ Namespace DataDynamics.ActiveReports
             mdicSections.Clear()
             mlstSections = New List(Of Section)
             For Each xsec In xdoc.Root.Elements("Section")
-                Dim objSec As Section = CType(Activator.CreateInstance(Type.GetType("DataDynamics.ActiveReports." & CStr(xsec.@Type))), Section)
+                Dim objSec As Section = CType(Activator.CreateInstance(Type.GetType("DataDynamics.ActiveReports." & xsec.@Type)), Section)
                 objSec.Name = xsec.@Name
                 objSec.DataField = If(xsec.@DataField, "")
                 objSec.FooterName = If(xsec.@Footer, "")
                 objSec.NewPage = (xsec.@NewPage = "Before")
                 objSec.Visible = (xsec.@Visible <> "False")
                 For Each xctl In xsec.Elements("Control")
-                    Dim objCtl As ARControl = CType(Activator.CreateInstance(Type.GetType("DataDynamics.ActiveReports." & CStr(xctl.@Kind))), ARControl)
+                    Dim objCtl As ARControl = CType(Activator.CreateInstance(Type.GetType("DataDynamics.ActiveReports." & xctl.@Kind)), ARControl)
                     objCtl.Name = xctl.@Name
                     objCtl.DataField = If(xctl.@DataField, "")
                     objCtl.Text = If(xctl.@Text, "")
