@@ -1,4 +1,4 @@
-''' <summary>集計と ＣＳＶ書出し（issue: Aggregation and CSV output (F8)）</summary>
+''' <summary>集計と ＣＳＶ書出し</summary>
 Public Class AggregationTests
 
     Private Const C_日付 As String = "2026/11/10"

@@ -1,4 +1,4 @@
-''' <summary>条件入力：キーパネル、テキストボックス、範囲行、マスタ検索、中止、期間（issue: Condition entry）</summary>
+''' <summary>条件入力：キーパネル、テキストボックス、範囲行、マスタ検索、中止、期間</summary>
 Public Class ConditionTests
 
 #Region "操作"

@@ -1,4 +1,4 @@
-''' <summary>担当者変更（Shift+F1）と設定画面（Shift+F5）のパスワード（issue: Staff change and the settings screen）</summary>
+''' <summary>担当者変更（Shift+F1）と設定画面（Shift+F5）のパスワード</summary>
 Public Class PasswordTests
     Implements IDisposable
 

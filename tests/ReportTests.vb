@@ -1,4 +1,4 @@
-''' <summary>帳票（issue: Report: F5 display, F6 immediate print, F7 PDF）</summary>
+''' <summary>帳票（F5 表示、F6 即印字、F7 ＰＤＦ）</summary>
 Public Class ReportTests
 
 #Region "共通"

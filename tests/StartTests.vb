@@ -1,4 +1,4 @@
-''' <summary>起動と終了（issue: Build, CI and start）</summary>
+''' <summary>起動と終了</summary>
 Public Class StartTests
 
     <Fact>
